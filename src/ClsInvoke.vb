@@ -1,0 +1,62 @@
+Imports System.Windows.Forms
+
+Public Class ClsInvoke
+    Public Sub New()
+    End Sub
+    ''' <summary>
+    ''' Runs dg once, with no arguments, after delay milliseconds on the calling thread's message
+    ''' loop. Interval rejects a delay below 1.
+    ''' </summary>
+    Public Function DelayInvoke(ByVal dg As [Delegate], ByVal delay As Integer)
+        Dim delayTimer As Timer = New Timer()
+        delayTimer.Interval = delay
+        AddHandler delayTimer.Tick, Sub()
+                                        ' Stopping and disposing before the call keeps the timer
+                                        ' from firing again, even if dg throws.
+                                        delayTimer.Stop()
+                                        delayTimer.Dispose()
+                                        dg.DynamicInvoke()
+                                    End Sub
+        delayTimer.Start()
+        Return True
+    End Function
+
+    Public Function InvokeInMainThread(ByVal code As MethodInvoker)
+        ' With no open form the code is dropped without running; otherwise Invoke waits until it
+        ' has run.
+        If Application.OpenForms.Count > 0 Then
+            Application.OpenForms.Item(0).Invoke(code)
+        End If
+        Return True
+    End Function
+
+    Dim idleDglist As New List(Of [Delegate])
+    Dim isAddIdleHander As Boolean = False
+    Dim isRunning As Boolean = False
+    Private Sub Application_Idle(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Blocks reentry if a queued delegate pumps messages and Idle fires again.
+        If isRunning Then
+            Return
+        Else
+            isRunning = True
+        End If
+        For Each dg As [Delegate] In idleDglist
+            dg.DynamicInvoke()
+        Next
+        idleDglist.Clear()
+        ' The handler runs once and is then removed; the next InvokeInIdle adds it again.
+        RemoveHandler Application.Idle, AddressOf Application_Idle
+        isAddIdleHander = False
+        isRunning = False
+    End Sub
+
+    Public Function InvokeInIdle(ByVal dg As [Delegate])
+        If Not isAddIdleHander Then
+            isAddIdleHander = True
+            AddHandler Application.Idle, AddressOf Application_Idle
+        End If
+        idleDglist.Add(dg)
+        Return True
+    End Function
+
+End Class

@@ -1,0 +1,40 @@
+''' <summary>
+''' Keeps callbacks by name and runs them synchronously on Post. Listeners are never removed, so
+''' each AddListener call adds one more callback.
+''' </summary>
+Public Class ClsNotification
+    Private Class NotificationPackage
+        Public NotificationName As String
+        Public Callback As NotificationEventHandler
+        Public UserInfo As Object
+        Public Listener As Control
+        Public Sub New(NotificationName As String, listener As Control, Callback As NotificationEventHandler, UserInfo As Object)
+            Me.NotificationName = NotificationName
+            Me.Callback = Callback
+            Me.UserInfo = UserInfo
+            Me.Listener = listener
+        End Sub
+    End Class
+    Public Event Notification(NotifacationName As String, UserInfo As Object, SenderInfo As Object)
+    Private _NotificationPackageList As New List(Of NotificationPackage)
+
+    ''' <summary>
+    ''' No duplicate check: registering the same name and callback twice makes Post call it twice.
+    ''' </summary>
+    Public Function AddListener(NotificationName As String, listener As Control, Callback As NotificationEventHandler, Optional UserInfo As Object = Nothing)
+        _NotificationPackageList.Add(New NotificationPackage(NotificationName, listener, Callback, UserInfo))
+        Return True
+    End Function
+
+    Public Function Post(NotificationName As String, Optional SenderInfo As Object = Nothing)
+        For Each n As NotificationPackage In _NotificationPackageList
+            If n.NotificationName = NotificationName Then
+                ' The first matching listener that has no handle or is disposed ends the whole
+                ' Post with False. Matches registered after it are not called.
+                If Not n.Listener.IsHandleCreated Or n.Listener.IsDisposed Then Return False
+                n.Callback(n.NotificationName, n.UserInfo, SenderInfo)
+            End If
+        Next
+        Return True
+    End Function
+End Class

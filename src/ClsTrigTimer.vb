@@ -1,0 +1,69 @@
+Imports System.Threading
+
+''' <summary>
+''' One-shot timer: the callback runs at most once, from the timeout or from Trig, and never after
+''' Abort.
+''' </summary>
+Public Class ClsTrigTimer
+    Private _timeout As Integer = 1
+    Private _cb As EventHandler
+    Private timer As Threading.Timer
+    Public isTimeOut As Boolean = False
+    Private isUsed As Boolean = False
+
+    Private Sub OnTimerTick(ByVal state As Object)
+        If isUsed = False Then
+            isUsed = True
+            ' Stops further ticks before the callback runs, so a slow callback is not entered
+            ' again.
+            timer.Change(-1, _timeout)
+            isTimeOut = True
+            timer.Dispose()
+            _cb.Invoke(Me, New EventArgs())
+        End If
+    End Sub
+
+    Public Sub New(ByVal timeout As Integer, ByVal callback As EventHandler)
+        _timeout = timeout
+        _cb = callback
+        ' A due time of -1 creates the timer stopped, so nothing fires until Run.
+        timer = New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf OnTimerTick), Nothing, -1, _timeout)
+    End Sub
+
+    Public Function Run()
+        If isUsed = False Then
+            ' Restarts the full countdown each call, so Run after Pause waits the whole timeout
+            ' again, not the time left.
+            timer.Change(_timeout, _timeout)
+        End If
+        Return Nothing
+    End Function
+
+    Public Function Pause()
+        If isUsed = False Then
+            timer.Change(-1, _timeout)
+        End If
+        Return Nothing
+    End Function
+
+    Public Function Trig()
+        If isUsed = False Then
+            isUsed = True
+            timer.Change(-1, _timeout)
+            ' Runs the callback on the caller's thread with Nothing as the EventArgs, and leaves
+            ' isTimeOut False.
+            _cb.Invoke(Me, Nothing)
+            timer.Dispose()
+        End If
+        Return Nothing
+    End Function
+
+    Public Function Abort()
+        If isUsed = False Then
+            isUsed = True
+            timer.Change(-1, _timeout)
+            timer.Dispose()
+        End If
+        Return Nothing
+    End Function
+End Class

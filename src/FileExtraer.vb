@@ -1,0 +1,132 @@
+Imports System
+Imports System.Text
+Imports System.IO
+Imports System.Diagnostics
+Public Class FileExtraer
+    ''' <summary>
+    ''' Set when no PDF text could be read because of a password, so callers can tell that from
+    ''' an empty document. Cleared once a reader is open.
+    ''' </summary>
+    Public Shared ErrPDFflag As Boolean = False
+    ''' <summary>
+    ''' GetRandomFileName returns letters, digits and a dot. The path is therefore ASCII
+    ''' whatever the source file is called. CreateDirectory does nothing if the folder exists.
+    ''' </summary>
+    Private Shared Function GetASCIITempFilePath(ByVal extName As String) As String
+        Dim t As String
+        t = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+        Directory.CreateDirectory(t & "\DallaRixs")
+        Dim name As String = System.IO.Path.GetRandomFileName()
+        Return t & "\DallaRixs\" & name & extName
+    End Function
+    Public Shared Function PDFExtraer(ByVal pdfFullName As String) As String
+        Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
+        Dim ItextPassword As String, strText As String = ""
+        Try
+            reader = New iTextSharp.text.pdf.PdfReader(pdfFullName)
+        Catch e As Exception
+            ' Only this exact message text leads to the password prompt.
+            If e.Message = "Bad user password" Then
+                ItextPassword = InputBox("Please enter the password", "DallaRix")
+                ' Cancelling InputBox also returns an empty string, so it is handled like a
+                ' blank entry.
+                If Trim(ItextPassword) = "" Then
+                    ErrPDFflag = True
+                    Return ""
+                End If
+                Try
+                    reader = New iTextSharp.text.pdf.PdfReader(pdfFullName, System.Text.Encoding.UTF8.GetBytes(ItextPassword))
+                Catch ex As Exception
+                    If e.Message = "Bad user password" Then
+                        MsgBox("The password is incorrect. Please try again.", , "DallaRix")
+                        ErrPDFflag = True
+                        Return ""
+                    End If
+                End Try
+            End If
+        End Try
+        ErrPDFflag = False
+        For i As Integer = 1 To reader.NumberOfPages
+            ' A fresh strategy for each page. A reused one would keep adding earlier pages to
+            ' every later result.
+            Dim its As New iTextSharp.text.pdf.parser.SimpleTextExtractionStrategy()
+            ' Pages are joined with no separator.
+            strText &= iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(reader, i, its)
+        Next i
+        reader.Close()
+        Return strText
+    End Function
+    Public Shared Function OfficeExtraer(ByVal officeFullName As String) As String
+        ' create temp copy of file with ASCII name
+        Dim tmpFile As String = GetASCIITempFilePath(Path.GetExtension(officeFullName))
+        FileCopy(officeFullName, tmpFile)
+        Dim process As New System.Diagnostics.Process()
+        process.StartInfo.FileName = G.Path.AppPath("\convbin\doctotext.exe")
+        ' The quotes keep a path with spaces as one argument.
+        process.StartInfo.Arguments = """" & tmpFile & """"
+        ' Redirecting output needs UseShellExecute set to False.
+        process.StartInfo.UseShellExecute = False
+        process.StartInfo.RedirectStandardOutput = True
+        process.StartInfo.RedirectStandardError = True
+        process.StartInfo.CreateNoWindow = True
+        process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+        process.Start()
+
+        Dim bytesRead As Integer ' number of bytes read in current loop pass
+        Dim mybuffer() As Byte = Nothing ' total number of bytes read from cmdline app
+        Dim strErr As String
+        Dim mybuff() As Byte ' temporary buffer
+        ReDim mybuff(1023)
+        Dim st As String = ""
+
+        Dim exiting As Boolean = False
+        Do Until exiting
+            ' Read returns 0 only when the converter closes its output, so the loop runs until
+            ' then.
+            bytesRead = process.StandardOutput.BaseStream.Read(mybuff, 0, mybuff.Length)
+
+            ' store number of bytes read so far
+            If bytesRead > 0 Then
+
+                ' make buffer of new length, and add this data
+                ReDim Preserve mybuff(bytesRead - 1)
+                ' Where the new chunk goes. After chunks of 1024 and 300 bytes, the buffer
+                ' holds 1324 bytes and the second chunk starts at index 1024.
+                Dim nextIndex As Integer = 0
+                If mybuffer Is Nothing Then
+                    ReDim mybuffer(bytesRead - 1)
+                Else
+                    nextIndex = mybuffer.Length
+                    ReDim Preserve mybuffer(mybuffer.Length - 1 + bytesRead)
+                End If
+                mybuff.CopyTo(mybuffer, nextIndex)
+
+                ' reset temporary buffer
+                ReDim mybuff(1023)
+            Else
+                exiting = True
+            End If
+        Loop
+
+        strErr = process.StandardError.ReadToEnd()
+
+        If mybuffer Is Nothing Then
+            ' failure!
+            Return Nothing
+        Else
+            ' Decoding everything at once keeps UTF-8 characters that span two 1024-byte
+            ' chunks intact.
+            st &= System.Text.UTF8Encoding.UTF8.GetString(mybuffer)
+        End If
+
+        process.Close()
+        System.IO.File.Delete(tmpFile) ' delete the copy
+
+        ' Any stderr text containing lowercase "error" discards the whole output.
+        If strErr.IndexOf("error") = -1 Then
+            Return st
+        Else
+            Return Nothing
+        End If
+    End Function
+End Class
