@@ -361,7 +361,8 @@ Public Class ClsAPIV2
     Private api_base As New BaseAPI()
     Public Sub New()
         s3client = AWSClientFactory.CreateAmazonS3Client("YOUR_AWS_ACCESS_KEY", "YOUR_AWS_SECRET_KEY")
-        api_base.Init("YOUR_APP_ID", "YOUR_APP_SECRET", 30000, "v2/", "https://api.example/")
+        ' NR12_API points the client at another server, as NR12_HOME does for the app folder.
+        api_base.Init("YOUR_APP_ID", "YOUR_APP_SECRET", 30000, "v2/", If(Environment.GetEnvironmentVariable("NR12_API"), "https://api.example/"))
     End Sub
     Public Sub FillFBLoginInfo(fbid As String, name As String, email As String, pic As String, info As String)
         api_base.FillFBLoginInfo(fbid, name, email, pic, info)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Keeps callbacks by name and runs them synchronously on Post. Listeners are never removed, so
-''' each AddListener call adds one more callback.
+''' Keeps callbacks by name and runs them synchronously on Post. Each AddListener call adds one
+''' more callback; RemoveListener takes a name's callback off again.
 ''' </summary>
 Public Class ClsNotification
     Private Class NotificationPackage
@@ -26,8 +26,14 @@ Public Class ClsNotification
         Return True
     End Function
 
+    Public Function RemoveListener(NotificationName As String, Callback As NotificationEventHandler)
+        _NotificationPackageList.RemoveAll(Function(n) n.NotificationName = NotificationName AndAlso n.Callback.Equals(Callback))
+        Return True
+    End Function
+
     Public Function Post(NotificationName As String, Optional SenderInfo As Object = Nothing)
-        For Each n As NotificationPackage In _NotificationPackageList
+        ' A copy is walked, because a callback may close its form and remove listeners.
+        For Each n As NotificationPackage In _NotificationPackageList.ToArray()
             If n.NotificationName = NotificationName Then
                 ' The first matching listener that has no handle or is disposed ends the whole
                 ' Post with False. Matches registered after it are not called.

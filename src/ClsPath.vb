@@ -59,6 +59,12 @@ Public Class ClsPath
         Else
             strRE = getRegvalue
         End If
+        ' A first start finds the folder, its Documents folder, and empty PE.xml and netvoices.xml.
+        If Not IO.File.Exists(JoinPath(strRE, "PE.xml")) Then
+            IO.Directory.CreateDirectory(JoinPath(strRE, "Documents"))
+            IO.File.WriteAllText(JoinPath(strRE, "PE.xml"), "<Xml />")
+            IO.File.WriteAllText(JoinPath(strRE, "netvoices.xml"), "<categories />")
+        End If
         If RelativeFileName Is Nothing Then
             Return FilterPath(strRE)
         Else

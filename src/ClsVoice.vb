@@ -772,6 +772,14 @@ Partial Public Class ClsVoice
     End Sub
 
     ''' <summary>
+    ''' The thread body for online voices. Its id is the one EndSpeak puts on the stop list.
+    ''' </summary>
+    Private Sub NetVoiceSpeak(ByVal text As String)
+        _currentNetVoiceThMgrID = Thread.CurrentThread.ManagedThreadId
+        Speak(text)
+    End Sub
+
+    ''' <summary>
     ''' Does nothing when already Ready. _isManualStop makes the end be reported as manual.
     ''' </summary>
     Public Sub EndSpeak()

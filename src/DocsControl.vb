@@ -309,7 +309,7 @@ Public Class DocsControl
             If (MsgBox("Do you want to delete the document?", vbYesNo, "DallaRix") = vbYes) Then
                 ' Only files inside the app's own Documents folder are deleted from disk. Files
                 ' opened from elsewhere are just dropped from the list.
-                If Path.GetDirectoryName(MyDocL.objDocInfo(MyDocL.nDocIndex).address) = G.Path.ConfigPath("\Documents") Then
+                If IO.Path.GetDirectoryName(MyDocL.objDocInfo(MyDocL.nDocIndex).address) = G.Path.ConfigPath("\Documents") Then
                     File.Delete(MyDocL.objDocInfo(MyDocL.nDocIndex).address)
                 End If
 
@@ -337,7 +337,7 @@ Public Class DocsControl
             Dim extension As String
 
             opentxt = m_Currentfile
-            extension = LCase(Path.GetExtension(opentxt))
+            extension = LCase(IO.Path.GetExtension(opentxt))
             ' Maps the extension to the list's type name. .docx is listed as "doc", and an
             ' extension not named here leaves the type empty.
             If extension = ".pdf" Then
@@ -353,7 +353,7 @@ Public Class DocsControl
             End If
 
             If openerror = False Then
-                MyDocL.AddDoc(strtitle, Path.GetFileNameWithoutExtension(opentxt), opentxt)
+                MyDocL.AddDoc(strtitle, IO.Path.GetFileNameWithoutExtension(opentxt), opentxt)
             End If
         End If
     End Sub
@@ -387,7 +387,7 @@ Public Class DocsControl
                         Case MsgBoxResult.Yes
                             Dim extension As String
                             Try
-                                extension = LCase(Path.GetExtension(m_Currentfile))
+                                extension = LCase(IO.Path.GetExtension(m_Currentfile))
                                 ' Only an existing .txt or .rtf file other than the welcome text
                                 ' is saved in place. The welcome text and PDF or Word sources go
                                 ' through Save As, so those files are never overwritten with
@@ -423,7 +423,7 @@ Public Class DocsControl
                     Return
                 End If
 
-                If LCase(Path.GetExtension(g_filename)) = ".pdf" Then
+                If LCase(IO.Path.GetExtension(g_filename)) = ".pdf" Then
                     FrmWait.Show(Me)
 
                     Application.DoEvents()
@@ -434,7 +434,7 @@ Public Class DocsControl
 
                     ' A PDF that yields only whitespace is rejected unless ErrPDFflag is set. Only
                     ' non-blank extracted text replaces the editor content.
-                    If Trim(getfiletext) = "" And ErrPDFflag = False Then
+                    If Trim(getfiletext) = "" And FileExtraer.ErrPDFflag = False Then
                         MsgBox("Sorry, we could not find any text. This PDF file may be a scanned document or is a protected document. ", vbOKOnly, "DallaRix")
                         FrmWait.Close()
                         openerror = True
@@ -454,9 +454,9 @@ Public Class DocsControl
                     FrmWait.Close()
                 ElseIf UCase(Strings.Right(g_filename, 3)) = "TXT" Then
 
-                    ' Takes the folder part up to the last backslash. A path without a backslash
+                    ' Takes the folder part up to the last separator. A path without one
                     ' makes Mid throw, and the catch below reports "Invalid file format."
-                    Dim strDir As String = Mid(g_filename, 1, InStrRev(g_filename, "\") - 1)
+                    Dim strDir As String = Mid(g_filename, 1, InStrRev(g_filename, IO.Path.DirectorySeparatorChar) - 1)
 
                     ' Text files in the app's documents folder are read as UTF-8. Other text files
                     ' go through the RichTextBox plain-text loader. The comparison ignores case.
@@ -531,7 +531,7 @@ Public Class DocsControl
                     Case MsgBoxResult.Yes
                         Dim extension As String
                         Try
-                            extension = LCase(Path.GetExtension(m_Currentfile))
+                            extension = LCase(IO.Path.GetExtension(m_Currentfile))
                             If m_Currentfile <> "" And m_Currentfile <> G.Path.AppPath("\InitText.txt") And _
                             (extension = ".txt" Or extension = ".rtf") Then
                                 SaveFile(rch)
@@ -568,7 +568,7 @@ Public Class DocsControl
                 If dlg = DialogResult.OK Then
                     Dim filename As String = OFD.FileName
 
-                    If LCase(Path.GetExtension(filename)) = ".pdf" Then
+                    If LCase(IO.Path.GetExtension(filename)) = ".pdf" Then
                         FrmWait.Show(Me)
                         Application.DoEvents()
 
@@ -577,7 +577,7 @@ Public Class DocsControl
                         getfiletext = FileExtraer.PDFExtraer(filename)
 
 
-                        If Trim(getfiletext) = "" And ErrPDFflag = False Then
+                        If Trim(getfiletext) = "" And FileExtraer.ErrPDFflag = False Then
                             MsgBox("Sorry, we could not find any text. This PDF file may be a scanned document or is a protected document. ", vbOKOnly, "DallaRix")
                             FrmWait.Close()
                             openerror = True
@@ -591,7 +591,7 @@ Public Class DocsControl
                         End If
                         FrmWait.Close()
                     ElseIf UCase(Strings.Right(OFD.FileName, 3)) = "TXT" Then
-                        Dim strDir As String = Mid(OFD.FileName, 1, InStrRev(OFD.FileName, "\") - 1)
+                        Dim strDir As String = Mid(OFD.FileName, 1, InStrRev(OFD.FileName, IO.Path.DirectorySeparatorChar) - 1)
                         If UCase(strDir) = UCase(G.Path.ConfigPath("documents")) Then
                             g_txtstring = File.ReadAllText(OFD.FileName, System.Text.Encoding.UTF8)
                             rch.Text = g_txtstring
@@ -658,10 +658,10 @@ Public Class DocsControl
             ' RTF is written as plain text and listed as "txt".
             If UCase(Strings.Right(m_Currentfile, 3)) = "RTF" Then
                 rch.SaveFile(m_Currentfile, RichTextBoxStreamType.RichText)
-                MyDocL.AddDoc("rtf", Path.GetFileNameWithoutExtension(m_Currentfile), m_Currentfile)
+                MyDocL.AddDoc("rtf", IO.Path.GetFileNameWithoutExtension(m_Currentfile), m_Currentfile)
             Else
                 rch.SaveFile(m_Currentfile, RichTextBoxStreamType.PlainText)
-                MyDocL.AddDoc("txt", Path.GetFileNameWithoutExtension(m_Currentfile), m_Currentfile)
+                MyDocL.AddDoc("txt", IO.Path.GetFileNameWithoutExtension(m_Currentfile), m_Currentfile)
             End If
 
             ' Reached only when the write succeeded. After a failed save the baseline stays old,
@@ -712,7 +712,7 @@ Public Class DocsControl
                     Case MsgBoxResult.Yes
                         Dim extension As String
                         Try
-                            extension = LCase(Path.GetExtension(m_Currentfile))
+                            extension = LCase(IO.Path.GetExtension(m_Currentfile))
                             If m_Currentfile <> "" And m_Currentfile <> G.Path.AppPath("\InitText.txt") And _
                             (extension = ".txt" Or extension = ".rtf") Then
                                 SaveFile(rch)
@@ -754,12 +754,12 @@ Public Class DocsControl
     Public Function getfiletxt(ByVal filename As String)
         Dim getfiletext As String
 
-        If LCase(Path.GetExtension(filename)) = ".pdf" Then
+        If LCase(IO.Path.GetExtension(filename)) = ".pdf" Then
             Application.DoEvents()
 
             getfiletext = FileExtraer.PDFExtraer(filename)
 
-            If Trim(getfiletext) = "" And ErrPDFflag = False Then
+            If Trim(getfiletext) = "" And FileExtraer.ErrPDFflag = False Then
 
             Else
                 If Trim(getfiletext) <> "" Then g_txtstring = getfiletext
@@ -855,7 +855,7 @@ Public Class DocsControl
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, _
                                          ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         Try
-            Dim extension As String = LCase(Path.GetExtension(m_Currentfile))
+            Dim extension As String = LCase(IO.Path.GetExtension(m_Currentfile))
             If m_Currentfile <> "" And m_Currentfile <> G.Path.AppPath("\InitText.txt") And _
             (extension = ".txt" Or extension = ".rtf") Then
                 SaveFile(rchtext)
@@ -914,7 +914,7 @@ Public Class DocsControl
                     Case MsgBoxResult.Yes
                         Dim extension As String
                         Try
-                            extension = LCase(Path.GetExtension(m_Currentfile))
+                            extension = LCase(IO.Path.GetExtension(m_Currentfile))
                             If m_Currentfile <> "" And m_Currentfile <> G.Path.AppPath("\InitText.txt") And _
                             (extension = ".txt" Or extension = ".rtf") Then
                                 SaveFile(rchtext)

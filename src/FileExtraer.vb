@@ -58,7 +58,7 @@ Public Class FileExtraer
     End Function
     Public Shared Function OfficeExtraer(ByVal officeFullName As String) As String
         ' create temp copy of file with ASCII name
-        Dim tmpFile As String = GetASCIITempFilePath(Path.GetExtension(officeFullName))
+        Dim tmpFile As String = GetASCIITempFilePath(IO.Path.GetExtension(officeFullName))
         FileCopy(officeFullName, tmpFile)
         Dim process As New System.Diagnostics.Process()
         process.StartInfo.FileName = G.Path.AppPath("\convbin\doctotext.exe")

@@ -32,6 +32,27 @@ Public Class FrmFbLogin
         AddHandler WebBrowser1.DocumentCompleted, AddressOf WebBrowser1_DocumentCompleted
     End Sub
 
+    ''' <summary>
+    ''' When Facebook redirects to login_success.html with a code, the code is exchanged for a
+    ''' token, the profile is read, and the Facebook login starts on a worker thread.
+    ''' </summary>
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As Object, ByVal e As WebBrowserDocumentCompletedEventArgs)
+        If Not e.Url.AbsoluteUri.Contains("login_success.html?code=") Then Exit Sub
+        fbcode = e.Url.Query.Substring(e.Url.Query.IndexOf("code=") + 5)
+        getaccess()
+        getfbtken()
+        If fbauthtoken = "" Then Exit Sub
+        fbresult = Newtonsoft.Json.JsonConvert.DeserializeObject(Of fbinfo)(G.Config.FBInfo)
+        G.Config.LoginType = "fb"
+        G.Config.FBId = fbresult.id
+        G.Config.UserName = fbresult.name
+        G.Config.UserEmail = fbresult.email
+        G.Config.FBPicUrl = "https://graph.facebook.com/" & fbresult.id & "/picture"
+        Me.Close()
+        Dim t As New Threading.Thread(AddressOf G.Account.Login)
+        t.Start()
+    End Sub
+
     Private Sub getaccess()
         Dim client As Net.WebClient = New Net.WebClient
         Dim url As String

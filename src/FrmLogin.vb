@@ -29,6 +29,32 @@ Public Class FrmLogin
 
     End Sub
 
+    ''' <summary>
+    ''' Logs in with the typed email and password on a worker thread; the form closes on success.
+    ''' </summary>
+    Private Sub LoginBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Trim(TextBox1.Text) = "" Or TextBox2.Text = "" Then
+            MsgBox("You must fill-in all of the fields.", MsgBoxStyle.SystemModal, "DallaRix")
+            Exit Sub
+        End If
+        G.Config.LoginType = "email"
+        G.Config.UserEmail = Trim(TextBox1.Text)
+        G.Config.UserPassword = TextBox2.Text
+        LoginBtn.Enabled = False
+        Dim t As New Threading.Thread(Sub()
+                                          G.Account.Login()
+                                          G.Invoke.InvokeInMainThread(Sub()
+                                                                          LoginBtn.Enabled = True
+                                                                          If G.IsLogin Then
+                                                                              Me.Close()
+                                                                          Else
+                                                                              MsgBox(G.Msg_LoginFailed, MsgBoxStyle.OkOnly, "DallaRix")
+                                                                          End If
+                                                                      End Sub)
+                                      End Sub)
+        t.Start()
+    End Sub
+
     Public Sub AuthFailed()
         MsgBox("Authorization failed.", MsgBoxStyle.OkOnly + MsgBoxStyle.OkOnly, "DallaRix")
 

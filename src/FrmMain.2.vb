@@ -511,6 +511,7 @@ Partial Public Class FrmMain
         If NowPanel <> 1 Then
             changeDocument()
         End If
+        SwitchToMyDocControl()
         ' pw is read once, so each of the ten steps sets the width to one more tenth of the
         ' starting width, 10 ms apart. With pw 300 the widths go 0, 30, 60 and so on.
         G.Invoke.DelayInvoke(Sub()
@@ -536,6 +537,7 @@ Partial Public Class FrmMain
         If NowPanel = 2 Then
         Else
             changeDocument()
+            SwitchToEBookDocControl()
         End If
         G.Invoke.DelayInvoke(Sub()
                                  Dim pw As Integer = G.EBookCtrl.rightPanel.Width
@@ -561,6 +563,7 @@ Partial Public Class FrmMain
         If NowPanel = 3 Then
         Else
             changeDocument()
+            SwitchToCloudDocControl()
         End If
         G.Invoke.DelayInvoke(Sub()
                                  Dim pw As Integer = G.CloudCtrl.rightPanel.Width

@@ -157,7 +157,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub SwitchToDocControl()
+    Private Sub SwitchToMyDocControl()
         Select Case NowPanel
             Case 1
                 btnPrev.Enabled = True
@@ -285,7 +285,7 @@ Partial Public Class FrmMain
 
 #End Region
 
-    Private Shared Function GetText() As String
+    Private Shared Function SpeakNextStr() As String
         Dim str As String = TextPre.InitReading(document.getNextStringByNet(1))
         ' In VB, = "" is also true for Nothing, so callers only need to test for Nothing.
         If str = "" Then

@@ -164,5 +164,216 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub FrmMain_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The shared panels outlive this window, so they are taken out before it is disposed.
+        plMain.Controls.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The mirror of FrmMain_FormClosed: every handler and listener it removes is added here.
+    ''' </summary>
+    Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        AddHandler G.Voice.VoiceStart, AddressOf documentStart
+        AddHandler G.Voice.VoicePreparing, AddressOf documentPrepare
+        AddHandler G.TextPre.pe_highlight, AddressOf documentH
+        AddHandler G.Voice.VoiceHighLight, AddressOf documenthighlight
+        AddHandler G.Voice.VoiceEnd, AddressOf documentvoiceend
+        AddHandler G.CloudCtrl.DownLoadText, AddressOf downloadText
+        AddHandler G.EBookCtrl.DownLoadText, AddressOf downloadText
+        AddHandler G.DocsCtrl.UploadDocument, AddressOf uploadDocument
+        AddHandler G.DocsCtrl.ChangeDocument, AddressOf changeDocument
+        AddHandler G.CloudCtrl.ChangeDocument, AddressOf changeDocument
+        AddHandler G.EBookCtrl.ChangeDocument, AddressOf changeDocument
+        AddHandler G.Voice.VoicePausing, AddressOf voicepause
+        AddHandler G.Voice.VoiceResuming, AddressOf voiceresume
+        AddHandler G.EBookCtrl.Reading_State, AddressOf ebookreadstate
+        AddHandler G.DocsCtrl.readready, AddressOf mydocready
+        AddHandler G.CloudCtrl.Reading_State, AddressOf ebookreadstate
+        AddHandler G.DocsCtrl.bSpellStr, AddressOf docspellsub
+        G.Notification.AddListener("NC_NetError", Me, AddressOf Me.Notification)
+        G.Notification.AddListener("NC_APIV2RST", Me, AddressOf Me.Notification)
+        G.Notification.AddListener("NC_HotKey", Me, AddressOf Me.Notification)
+        G.Notification.AddListener("NC_LoginStatus", Me, AddressOf Me.Notification)
+
+        For Each b As NaTexturedButton In New NaTexturedButton() {btnPlay, btnStop, btnPrev, btnNext, btnMp3, btnOCR, btnSwitch, btnClose, btnMinimize, btnMaximize, btnSettings, btnMiniboard, btnUpgrade, btnhelp, btnLogin, btnIcon, btnFeedback, docbtn, cloudydocbtn, freebookbtn, seebtn, btnVoiceSelectOK, btnfreevoiceselect, btnOpenInUpload, btnCloseInUpload}
+            Dim n As String = "res\main\" & b.Name.ToLower
+            b.SetImage(G.Path.AppPath(n & "_on.png"), G.Path.AppPath(n & "_up.png"), G.Path.AppPath(n & "_down.png"), G.Path.AppPath(n & "_dis.png"))
+            b.Cursor = Cursors.Hand
+        Next
+        btnPlay.SetNegativeImage(G.Path.AppPath("res\main\btnpause_on.png"), G.Path.AppPath("res\main\btnpause_up.png"), G.Path.AppPath("res\main\btnpause_down.png"), G.Path.AppPath("res\main\btnpause_dis.png"))
+        btnPlay.SetAnimateImage(G.Cache.AcquireImage(G.Path.AppPath("res\main\load.gif")))
+        btnLogin.SetAnimateImage(G.Cache.AcquireImage(G.Path.AppPath("res\main\load.gif")))
+
+        ' A reopened main window binds the shared panels again, so their old bindings go first.
+        For Each c As Control In New Control() {G.DocsCtrl, G.CloudCtrl, G.EBookCtrl}
+            ClearBindings(c)
+        Next
+        BindingControls()
+        NowPanel = 4
+        SwitchToMyDocControl()
+        ChangeState("stop")
+        G.AddLocalCombo(CombLocal)
+        G.AddLangCombo(CMBlang)
+        ShowVoiceRate()
+        G.GetVoiceIndex(G.Config.IsNetVoice, If(G.Config.IsNetVoice, CMBnetvoice.Text, CombLocal.Text))
+        ShowVoiceBtn()
+        btnLogin.Direction = If(G.IsLogin, 0, 1)
+        G.g_FrmName = Me.Name
+        Panel1.Visible = G.IsAppFirstRun
+        Timer1.Enabled = True
+    End Sub
+
+    Private Sub ClearBindings(ByVal c As Control)
+        c.DataBindings.Clear()
+        For Each child As Control In c.Controls
+            ClearBindings(child)
+        Next
+    End Sub
+
+    Private Sub documentStart()
+        ChangeState("play")
+        btnPlay.StopAnimate()
+    End Sub
+
+    ''' <summary>
+    ''' The state switches to play at once, and the animation runs until documentStart stops it.
+    ''' </summary>
+    Private Sub documentPrepare()
+        ChangeState("play")
+        btnPlay.StartAnimate()
+    End Sub
+
+    Private Sub voicepause()
+        ChangeState("pause")
+    End Sub
+
+    Private Sub voiceresume()
+        ChangeState("play")
+    End Sub
+
+    ''' <summary>
+    ''' Another document or panel takes the reader's place, so reading stops.
+    ''' </summary>
+    Private Sub changeDocument()
+        If G.Config.IsReading Then btnStop_Click(Nothing, Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' Play and MP3 are offered only while the shown panel holds a text.
+    ''' </summary>
+    Private Sub ebookreadstate(ByVal state As Boolean)
+        btnPlay.Enabled = state
+        btnMp3.Enabled = state
+    End Sub
+
+    Private Sub mydocready()
+        SetColor()
+    End Sub
+
+    Private Sub docspellsub(ByVal str As String)
+        If Not G.Config.IsReading Then G.Voice.BeginSpeak(str, G.Config.VoiceIndex, G.Config.VoiceRate, Nothing, "SAFT22kHz16BitMono")
+    End Sub
+
+    ''' <summary>
+    ''' A cloud document or e-book becomes a local copy in My Documents, and is shown there.
+    ''' </summary>
+    Private Sub downloadText(ByVal strAddress As String, ByVal strTitle As String, ByVal strExtension As String)
+        Dim target As String = G.Path.ConfigPath("\Documents\" & strTitle & ".txt")
+        IO.File.Copy(strAddress, target, True)
+        SwitchToDocControl()
+        G.DocsCtrl.g_filename = target
+        G.DocsCtrl.loadfile(G.DocsCtrl.rchtext)
+        G.DocsCtrl.MyDocL.AddDoc("txt", strTitle, target)
+    End Sub
+
+    ''' <summary>
+    ''' Uploads on a worker thread while the wait window shows, then polls the article's status
+    ''' until the server has turned it into a cloud document.
+    ''' </summary>
+    Private Sub uploadDocument(ByVal strAddress As String, ByVal strTitle As String)
+        Dim t As New Threading.Thread(Sub()
+                                Dim rst As ClsAPIV2.FilesHandleStc = G.APIV2.Files_UploadAndHandle(strAddress, strTitle & IO.Path.GetExtension(strAddress))
+                                If rst.articleid Is Nothing Then
+                                    G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
+                                Else
+                                    getartstatusTimer = New Threading.Timer(AddressOf getartstatus, rst.articleid, 500, 1000)
+                                End If
+                            End Sub)
+        t.Start()
+        G.BeginGlobalWait()
+    End Sub
+
+    Private Sub getartstatus(ByVal artid As Object)
+        Dim st As ClsAPIV2.ArtStatusStc = G.APIV2.User_GetArtStatus(artid)
+        If st.rst Is Nothing Then
+            G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
+        ElseIf st.status = "ready" Then
+            G.Invoke.InvokeInMainThread(AddressOf fromUrlDownloadToPath)
+        End If
+    End Sub
+
+    Private Sub btnOpenInUpload_Click(sender As Object, e As EventArgs) Handles btnOpenInUpload.Click
+        uploadPanel.Visible = False
+        changeDocument()
+        SwitchToCloudDocControl()
+    End Sub
+
+    Private Sub btnCloseInUpload_Click(sender As Object, e As EventArgs) Handles btnCloseInUpload.Click
+        uploadPanel.Visible = False
+    End Sub
+
+    ''' <summary>
+    ''' Listens as the floating bar does; notifications from worker threads are handed to the main
+    ''' thread first.
+    ''' </summary>
+    Private Sub Notification(ByVal NotifacationName As String, ByVal UserInfo As Object, ByVal SenderInfo As Object)
+        If InvokeRequired Then
+            BeginInvoke(New ClsNotification.NotificationEventHandler(AddressOf Notification), NotifacationName, UserInfo, SenderInfo)
+            Exit Sub
+        End If
+        Select Case NotifacationName
+            Case "NC_HotKey"
+                Select Case CType(SenderInfo, String)
+                    Case "HK_Type_PlayAndStop"
+                        If btnPlay.Direction = 1 Then
+                            btnStop_Click(Nothing, Nothing)
+                        ElseIf btnPlay.Enabled And Not btnPlay.isAnimating Then
+                            btnPlay_Click(Nothing, Nothing)
+                        End If
+                    Case "HK_Type_ToMp3"
+                        btnMp3_Click(Nothing, Nothing)
+                    Case "HK_Type_Floatingbar"
+                        btnMiniboard_Click(Nothing, Nothing)
+                    Case "HK_Type_SpeedUp"
+                        If btnSettings.Enabled And G.Config.VoiceRate < 10 Then G.Config.VoiceRate += 1
+                        RefreshVoiceRate()
+                    Case "HK_Type_SpeedDown"
+                        If btnSettings.Enabled And G.Config.VoiceRate > -10 Then G.Config.VoiceRate -= 1
+                        RefreshVoiceRate()
+                    Case "HK_Type_ChangeSpeaker"
+                        If btnSettings.Enabled And CombLocal.SelectedIndex < CombLocal.Items.Count - 1 Then
+                            CombLocal.SelectedIndex += 1
+                            btnfreevoiceselect_Click(Nothing, Nothing)
+                        End If
+                    Case "HK_Type_Pause"
+                        If btnPlay.Direction = 1 And Not btnPlay.isAnimating Then btnPlay_Click(Nothing, Nothing)
+                End Select
+            Case "NC_APIV2RST"
+                If CType(SenderInfo, String) = "ERROR_NOENOUGHQUOTA" Then
+                    btnStop_Click(Nothing, Nothing)
+                    showlimitreadfrom()
+                End If
+            Case "NC_LoginStatus"
+                Select Case CType(SenderInfo, String)
+                    Case "LS_LoginStart"
+                        btnLogin.StartAnimate()
+                    Case "LS_LoginSuccess"
+                        btnLogin.StopAnimate()
+                        btnLogin.Direction = 0
+                        G.CloudCtrl.InitCloudControl(True)
+                    Case "LS_LoginFailed", "LS_LogoutSuccess"
+                        btnLogin.StopAnimate()
+                        btnLogin.Direction = 1
+                End Select
+        End Select
     End Sub
 End Class

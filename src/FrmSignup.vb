@@ -133,7 +133,7 @@ Public Class FrmSignup
         Me.Close()
         Application.DoEvents()
 
-        G.Invoke.DelayInvoke(AddressOf FrmLoginDelayInvoke, 10)
+        G.Invoke.DelayInvoke(New MethodInvoker(AddressOf FrmLoginDelayInvoke), 10)
     End Sub
     ''' <summary>
     ''' Errors from showing FrmLogin are shown in a message box instead of being thrown.

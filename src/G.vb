@@ -410,6 +410,75 @@ Module G
 
 
     ''' <summary>
+    ''' Runs at start, before the main form: reads settings.xml into Config (the mirror of UnInit),
+    ''' creates the panels, the voice and the document, fills VoiceLocal and VoiceNet, starts the
+    ''' saved login and shows the main window. The panels come first, so the voice is made on a
+    ''' thread that already has the window message context.
+    ''' </summary>
+    Public Sub Init()
+        Dim s As String = Path.ConfigPath("\settings.xml")
+        Config.IsNetVoice = CBool(Config.LoadXML(s, "ReadSet", "voiceflag", "False"))
+        Config.IsLocalVoice = Not Config.IsNetVoice
+        Config.LocalVoiceIndex = CInt(Config.LoadXML(s, "ReadSet", "localvoiceindex", "0"))
+        Config.NetVoiceLangIndex = CInt(Config.LoadXML(s, "ReadSet", "netlangindex", "0"))
+        Config.NetVoiceIndex = CInt(Config.LoadXML(s, "ReadSet", "netvoiceindex", "0"))
+        Config.StrReadBy = If(Config.LoadXML(s, "ReadSet", "ReadBy", "sentence") = "sentence", 0, 1)
+        Config.MoreHotKeyEnable = CBool(Config.LoadXML(s, "ReadSet", "HotKeyEnable", "1"))
+        IsAppFirstRun = CBool(Config.LoadXML(s, "ReadSet", "FirstRun", "True"))
+        Config.picHighlight = Color.FromArgb(CInt(Config.LoadXML(s, "FrmSet", "HighlightColor", Color.Yellow.ToArgb())))
+        Config.picForeColor = Color.FromArgb(CInt(Config.LoadXML(s, "FrmSet", "ForeColor", Color.Black.ToArgb())))
+        Config.picBackColor = Color.FromArgb(CInt(Config.LoadXML(s, "FrmSet", "BackColor", Color.White.ToArgb())))
+        Config.FontName = Config.LoadXML(s, "FrmSet", "FontName", "Arial")
+        Config.FontSize = CSng(Config.LoadXML(s, "FrmSet", "FontSize", "12"))
+        Config.FontStyle_HasBold = CBool(Config.LoadXML(s, "FrmSet", "FontBold", "False"))
+        Config.FontStyle_HasItalic = CBool(Config.LoadXML(s, "FrmSet", "FontItalic", "False"))
+        Config.FontStyle_HasStrikethru = CBool(Config.LoadXML(s, "FrmSet", "FontStrikethru", "False"))
+        Config.FontStyle_HasUnderline = CBool(Config.LoadXML(s, "FrmSet", "FontUnderline", "False"))
+        Config.Font = New Font(Config.FontName, Config.FontSize, Utils.GetFontStyle())
+        Config.IgnoreAllCapitalWordsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreAllCapitalWordsBtn", "False"))
+        Config.IgnoreFirstCapitalWordsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreFirstCapitalWordsBtn", "False"))
+        Config.IgnoreInternetAddressesBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreInternetAddressesBtn", "False"))
+        Config.IgnoreHtmlTagsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreHtmlTagsBtn", "False"))
+        Config.IgnoreHyphenatedWordsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreHyphenatedWordsBtn", "False"))
+        Config.IgnoreMixedCapsWordsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreMixedCapsWordsBtn", "False"))
+        Config.IgnoreMixedDigitWordsBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreMixedDigitWordsBtn", "False"))
+        Config.IgnoreFileNamesBtn = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreFileNamesBtn", "False"))
+        Config.IgnoreRepeatWords = CBool(Config.LoadXML(s, "FrmSet", "isIgnoreRepeatWords", "False"))
+        Config.LastDocIndex = CInt(Config.LoadXML(s, "FrmSet", "lastdocindex", "0"))
+        Config.ChkPPTbar = Config.LoadXML(s, "FrmSet", "isshowPP", "0") = "1"
+        Config.ChkWordbar = Config.LoadXML(s, "FrmSet", "isshowWord", "0") = "1"
+        Config.ChkOutlookbar = Config.LoadXML(s, "FrmSet", "isshowOutLook", "0") = "1"
+        Config.VoiceRate = CInt(Config.LoadXML(s, "FrmSet", "VoiceRate", "0"))
+        Config.ChkLetter = CBool(Config.LoadXML(s, "ReadWindow", "SpellLetter", "False"))
+        Config.ChkWord = CBool(Config.LoadXML(s, "ReadWindow", "SpellWord", "False"))
+        Config.ChkSentence = CBool(Config.LoadXML(s, "ReadWindow", "SpellSen", "False"))
+        Config.LoginType = Config.LoadXML(s, "Active", "logintype", "")
+        Config.UserEmail = Config.LoadXML(s, "Active", "Email", "")
+        Config.UserPassword = Config.LoadXML(s, "Active", "Password", "")
+        Config.FBId = Config.LoadXML(s, "Active", "fbid", "")
+        Config.FBInfo = Config.LoadXML(s, "Active", "fbinfo", "")
+        Config.FBPicUrl = Config.LoadXML(s, "Active", "fbpic", "")
+        Config.UserName = Config.LoadXML(s, "Active", "name", "")
+        g_SoftVer = Com_Version
+
+        DocsCtrl = New DocsControl
+        CloudCtrl = New CloudControl
+        EBookCtrl = New EbookControl
+        Voice = New ClsVoice
+        Document = New ClsDocument
+        For Each v As ClsVoice.VoiceItem In Voice.Voices()
+            If v.isnetvoice Then VoiceNet.Add(v) Else VoiceLocal.Add(v)
+        Next
+
+        If Trim(Config.LoginType) <> "" Then
+            Dim t As New Thread(AddressOf Account.Login)
+            t.Start()
+        End If
+        frm_Main = New FrmMain
+        frm_Main.Show()
+    End Sub
+
+    ''' <summary>
     ''' Saves reading and display settings to settings.xml, then the local document list. DocsCtrl
     ''' must be set before this runs, since its save is the last step.
     ''' </summary>

@@ -1,4 +1,5 @@
 Public Class NaButtonBase
+    Inherits System.Windows.Forms.Button
 
 
     ''' <summary>

@@ -10,6 +10,13 @@ Public Class NaCentButton
     ''' </summary>
     Private Property _direction As Integer = 0
 
+    ''' <summary>
+    ''' Center is the designers' starting Direction, 0, which draws PositiveImageGroup.
+    ''' </summary>
+    Public Enum DirectionType
+        Center = 0
+    End Enum
+
     Public Sub New()
         MyBase.New()
         InitializeComponent()

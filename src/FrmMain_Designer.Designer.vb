@@ -1,7 +1,0 @@
-Imports System.Resources
-
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated(), _
- Global.System.Serializable()> _
-Partial Class FrmMain_Designer
-
-End Class

@@ -1,0 +1,17 @@
+#!/bin/bash
+# Builds the program, its stand-ins and the tests, starts Xvfb and the API stand-in, and runs the
+# tests under Mono with a fresh home (so a fresh config folder). Exit code 0 when all pass.
+set -e
+cd "$(dirname "$0")/.."
+RUNNER=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+dotnet build tests/RalveRel.Tests.vbproj -nologo -v q
+dotnet build stubs/ApiServer/ApiServer.vbproj -nologo -v q
+WORK=$(mktemp -d)
+Xvfb :97 -screen 0 1400x900x24 >/dev/null 2>&1 & XPID=$!
+mono stubs/ApiServer/bin/Debug/net48/ApiServer.exe 18613 "$WORK/api" >/dev/null 2>&1 & APID=$!
+trap 'kill $XPID $APID 2>/dev/null' EXIT
+sleep 2
+export DISPLAY=:97 MONO_IOMAP=all HOME="$WORK/home" NR12_API=http://127.0.0.1:18613/
+export NR12_HOME="$PWD/src/bin/Debug/net48"
+mkdir -p "$HOME"
+mono "$RUNNER" tests/bin/Debug/net48/RalveRel.Tests.dll -parallel none "$@"
