@@ -1,5 +1,5 @@
 ' Stand-in for the user32 calls of the original WinAPI module (form dragging, class styles, hot keys,
-' keybd_event), rebuilt on WinForms. Hot keys work in the program's own windows only.
+' keybd_event), rebuilt on WinForms and Debian's xdotool. Hot keys work in the program's own windows only.
 Imports System.Reflection
 Namespace Common
     Public Module WinAPI
