@@ -219,6 +219,7 @@ Partial Public Class FrmMain
         btnLogin.Direction = If(G.IsLogin, 0, 1)
         G.g_FrmName = Me.Name
         Panel1.Visible = G.IsAppFirstRun
+        Panel1.BringToFront()
         Timer1.Enabled = True
     End Sub
 
