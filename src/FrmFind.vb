@@ -38,6 +38,8 @@ Public Class FrmFind
 
             Else
 
+                ' Mono's Find does not select the match, so it is selected here.
+                G.DocsCtrl.rchtext.Select(CInt(lCount), TxtFind.Text.Length)
                 'set focus back to the rich text window and change the search button to find next
                 G.DocsCtrl.rchtext.Focus()
                 ' From here the next click continues from the end of this match.
@@ -63,6 +65,7 @@ Public Class FrmFind
 
             Else
 
+                G.DocsCtrl.rchtext.Select(CInt(lCount), TxtFind.Text.Length)
                 'set the focus back to the rich text window
                 G.DocsCtrl.rchtext.Focus()
 
@@ -133,7 +136,8 @@ Public Class FrmFind
             ' replacement containing the find text is not matched again.
             Do
                 'if search is not found exit the loop
-                If (.rchtext.Find(TxtFind.Text, CInt(nPosition), -1, CType(SearchAttributes, RichTextBoxFinds))) = -1 Then
+                Dim nFound As Integer = .rchtext.Find(TxtFind.Text, CInt(nPosition), -1, CType(SearchAttributes, RichTextBoxFinds))
+                If nFound = -1 Then
 
                     ' Nothing is shown when no replacement was made.
                     If (nCount > 0) Then MsgBox("The specified region has been searched." & vbCrLf &
@@ -147,6 +151,7 @@ Public Class FrmFind
 
                 End If
 
+                .rchtext.Select(nFound, TxtFind.Text.Length)
                 'set start position to the end of the replaced text
                 nPosition = .rchtext.SelectionStart + Len(TxtReplace.Text)
 

@@ -4,6 +4,10 @@
 ''' </summary>
 Public Module App
     Private _system As Form
+    ''' <summary>
+    ''' The editor's text when the program had started.
+    ''' </summary>
+    Public StartText As String
 
     Private Sub Start()
         If _system IsNot Nothing Then Exit Sub
@@ -11,7 +15,10 @@ Public Module App
         Dim t As New Threading.Thread(Sub()
                                           G.Init()
                                           _system = RalveRel.My.MyProject.Forms.FrmSystem
-                                          AddHandler _system.Load, Sub() ready.Set()
+                                          AddHandler _system.Load, Sub()
+                                                                       StartText = G.DocsCtrl.rchtext.Text
+                                                                       ready.Set()
+                                                                   End Sub
                                           Application.Run(_system)
                                       End Sub)
         t.SetApartmentState(Threading.ApartmentState.STA)
@@ -29,6 +36,49 @@ Public Module App
         Start()
         _system.Invoke(a)
     End Sub
+
+    ''' <summary>
+    ''' Starts UI code that will open a modal dialog, without waiting for it.
+    ''' </summary>
+    Public Sub Post(a As Action)
+        Start()
+        _system.BeginInvoke(a)
+    End Sub
+
+    Public Sub Click(c As Control)
+        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    Private Iterator Function AllControls(c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d In AllControls(child)
+                Yield d
+            Next
+        Next
+    End Function
+
+    ''' <summary>
+    ''' Answers the open dialog (a message box, an input box or a file dialog) that has a button
+    ''' with the given text: types input into its text field first, when given, and returns the
+    ''' message it showed.
+    ''' </summary>
+    Public Function Answer(button As String, Optional input As String = Nothing) As String
+        Dim msg As String = Nothing
+        Assert.True(WaitFor(Function()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                                    Dim b = AllControls(f).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = button And x.Visible)
+                                    If b Is Nothing Then Continue For
+                                    If input IsNot Nothing Then AllControls(f).First(Function(x) (TypeOf x Is TextBox OrElse TypeOf x Is ComboBox AndAlso CType(x, ComboBox).DropDownStyle = ComboBoxStyle.DropDown) And x.Visible).Text = input
+                                    Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                                    If fi IsNot Nothing Then msg = fi.GetValue(f)
+                                    b.PerformClick()
+                                    Return True
+                                Next
+                                Return False
+                            End Function), "no dialog with " & button)
+        Return msg
+    End Function
 
     ''' <summary>
     ''' Waits, with the UI thread running, until the condition (checked on it) holds.

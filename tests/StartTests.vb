@@ -6,7 +6,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartShowsTheMainWindowWithTheDocumentPanel()
         Assert.True(App.Run(Function() G.frm_Main.Visible And G.frm_Main.plMain.Controls.Contains(G.DocsCtrl)))
-        Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text.StartsWith("Welcome to DallaRix")))
+        Assert.StartsWith("Welcome to DallaRix", App.StartText)
         Assert.NotEmpty(G.VoiceLocal)
         Assert.Equal(G.VoiceLocal(0).showname, App.Run(Function() G.frm_Main.CombLocal.Items(0)))
     End Sub
