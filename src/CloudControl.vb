@@ -52,6 +52,9 @@ Public Class CloudControl
     Public Sub getCloudList()
 
         If Not (G.IsLogin) Then
+            ' Logged out: the not-logged-in view, and no documents for getDocList to count.
+            mixartlist = New ClsAPIV2.MixedArtListStc With {.list = {}, .sample = {}}
+            G.Invoke.InvokeInMainThread(Sub() Me.DocList1.NotLogIn())
             Exit Sub
         End If
 
@@ -59,6 +62,7 @@ Public Class CloudControl
         ' A missing rst is treated as a timeout. This runs on the worker thread, so list changes
         ' go through InvokeInMainThread.
         If (mixartlist.rst Is Nothing) Then
+            mixartlist = New ClsAPIV2.MixedArtListStc With {.list = {}, .sample = {}}
             G.Invoke.InvokeInMainThread(Sub() Me.DocList1.LoadTimeOut())
             Exit Sub
         End If

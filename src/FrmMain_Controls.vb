@@ -370,7 +370,6 @@ Partial Public Class FrmMain
                     Case "LS_LoginSuccess"
                         btnLogin.StopAnimate()
                         btnLogin.Direction = 0
-                        G.CloudCtrl.InitCloudControl(True)
                     Case "LS_LoginFailed", "LS_LogoutSuccess"
                         btnLogin.StopAnimate()
                         btnLogin.Direction = 1

@@ -14,4 +14,10 @@ sleep 2
 export DISPLAY=:97 MONO_IOMAP=all HOME="$WORK/home" NR12_API=http://127.0.0.1:18613/
 export NR12_HOME="$PWD/src/bin/Debug/net48"
 mkdir -p "$HOME"
-mono "$RUNNER" tests/bin/Debug/net48/RalveRel.Tests.dll -parallel none "$@"
+# Mono may fail while finalizing forms at shutdown, after the results are written, so the
+# verdict is read from the results file.
+mono "$RUNNER" tests/bin/Debug/net48/RalveRel.Tests.dll -parallel none -noappdomain -xml "$WORK/results.xml" "$@" || true
+A=$(grep -o '<assembly [^>]*>' "$WORK/results.xml")
+n() { echo "$A" | grep -o " $1=\"[0-9]*\"" | grep -o '[0-9]*'; }
+echo "$(n passed) passed, $(( $(n failed) + $(n errors) )) failed"
+[ "$(n failed)" = 0 ] && [ "$(n errors)" = 0 ] && [ "$(n total)" != 0 ]
