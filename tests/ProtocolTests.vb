@@ -45,8 +45,11 @@ Public Class ProtocolTests
     <Fact>
     Public Sub AnErrorBodyOrNoReplyPostsANetError()
         Dim errors As Integer = 0
-        Dim listener As New Label
-        listener.CreateControl()
+        Dim listener As Label = App.Run(Function()
+                                            Dim l As New Label
+                                            l.CreateControl()
+                                            Return l
+                                        End Function)
         G.Notification.AddListener("NC_NetError", listener, Sub(n, u, s) errors += 1)
         Dim api = Serve(18616, "Error: the server failed")
         Assert.Null(api.Voice_Enumerate().rst)

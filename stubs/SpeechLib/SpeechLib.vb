@@ -245,7 +245,7 @@ Namespace SpeechLib
             If (Flags And SpeechVoiceSpeakFlags.SVSFIsXML) <> 0 Then Text = Regex.Replace(Text, "<[^>]*>", Function(m) New String(" "c, m.Length))
             Dim v = Voice, out = _out, args = String.Format("-b 1 --stdout --stdin -v {0} -s {1} -a {2}{3}", v.Voice,
                 CInt(Math.Min(450, Math.Max(80, 175 * 3 ^ (Rate / 10)))), Volume, If((Flags And SpeechVoiceSpeakFlags.SVSFNLPSpeakPunc) <> 0, " --punct", ""))
-            _tail = _tail.ContinueWith(Sub() Run(num, gen, v, out, Text, args))
+            _tail = _tail.ContinueWith(Sub() Run(num, gen, v, out, Text, args), TaskContinuationOptions.LongRunning)
             If (Flags And SpeechVoiceSpeakFlags.SVSFlagsAsync) = 0 Then _tail.Wait()
             Return num
         End Function
@@ -296,9 +296,11 @@ Namespace SpeechLib
 
         Friend Shared Function Pipe(exe As String, args As String, input As Byte()) As Byte()
             Using p = Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True})
-                Dim ms As New MemoryStream, rd = p.StandardOutput.BaseStream.CopyToAsync(ms)
-                p.StandardInput.BaseStream.Write(input, 0, input.Length) : p.StandardInput.Close()
-                rd.Wait() : p.WaitForExit()
+                Dim ms As New MemoryStream, wr As New Thread(Sub()
+                                                              p.StandardInput.BaseStream.Write(input, 0, input.Length) : p.StandardInput.Close()
+                                                          End Sub)
+                wr.Start()
+                p.StandardOutput.BaseStream.CopyTo(ms) : p.WaitForExit()
                 Return ms.ToArray()
             End Using
         End Function
