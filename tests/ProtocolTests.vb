@@ -28,9 +28,10 @@ Public Class ProtocolTests
         t.IsBackground = True
         t.Start()
         Seen.Clear()
+        Dim stand = Environment.GetEnvironmentVariable("NR12_API")
         Environment.SetEnvironmentVariable("NR12_API", "http://127.0.0.1:" & port & "/")
         Dim api As New ClsAPIV2
-        Environment.SetEnvironmentVariable("NR12_API", "http://127.0.0.1:18613/")
+        Environment.SetEnvironmentVariable("NR12_API", stand)
         Return api
     End Function
 
@@ -54,9 +55,10 @@ Public Class ProtocolTests
         Dim api = Serve(18616, "Error: the server failed")
         Assert.Null(api.Voice_Enumerate().rst)
         Assert.Equal(1, errors)
+        Dim stand = Environment.GetEnvironmentVariable("NR12_API")
         Environment.SetEnvironmentVariable("NR12_API", "http://127.0.0.1:18615/")
         Dim offline As New ClsAPIV2
-        Environment.SetEnvironmentVariable("NR12_API", "http://127.0.0.1:18613/")
+        Environment.SetEnvironmentVariable("NR12_API", stand)
         Assert.Null(offline.Voice_Enumerate().rst)
         Assert.Equal(2, errors)
     End Sub

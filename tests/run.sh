@@ -9,11 +9,12 @@ dotnet build stubs/ApiServer/ApiServer.vbproj -nologo -v q
 WORK=$(mktemp -d)
 D=$((100 + $$ % 800))
 Xvfb :$D -screen 0 1400x900x24 >/dev/null 2>&1 & XPID=$!
-mono stubs/ApiServer/bin/Debug/net48/ApiServer.exe 18613 "$WORK/api" >/dev/null 2>&1 & APID=$!
+P=$((18700 + $$ % 200))
+mono stubs/ApiServer/bin/Debug/net48/ApiServer.exe $P "$WORK/api" >/dev/null 2>&1 & APID=$!
 trap 'kill $XPID $APID 2>/dev/null' EXIT
 while [ ! -e /tmp/.X11-unix/X$D ]; do sleep 0.2; done
 sleep 1
-export DISPLAY=:$D MONO_IOMAP=all HOME="$WORK/home" NR12_API=http://127.0.0.1:18613/
+export DISPLAY=:$D MONO_IOMAP=all HOME="$WORK/home" NR12_API=http://127.0.0.1:$P/
 export NR12_HOME="$PWD/src/bin/Debug/net48"
 mkdir -p "$HOME"
 # Mono may fail while finalizing forms at shutdown, after the results are written, so the
