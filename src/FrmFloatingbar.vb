@@ -123,6 +123,7 @@ Public Class FrmFloatingbar
               Exit Select
             End If
           Case "HK_Type_Floatingbar"
+            mainbtn_Click(Nothing, Nothing)
           Case "HK_Type_ToMp3"
             Application.DoEvents()
             g_strClipTmp = RTBMini.Text

@@ -69,9 +69,10 @@ Partial Public Class FrmMainSettings
         Dim strReadHotkey(7) As String
         For i As Integer = 1 To 7
             ' A stored hotkey is its modifier names joined by "+", with the key last, and it
-            ' defaults to "Ctrl+Add". For example, "Ctrl+Shift+F5" ticks Ctrl and Shift and
+            ' defaults to "Ctrl+Alt+" and the row number (one default for all rows made
+            ' every first OK a duplicate). For example, "Ctrl+Shift+F5" ticks Ctrl and Shift and
             ' selects "F5".
-            strReadHotkey(i) = G.Config.LoadXML(G.Path.ConfigPath("\settings.xml"), "ReadSet", "HotKey" & CType(i, String), "Ctrl+Add")
+            strReadHotkey(i) = G.Config.LoadXML(G.Path.ConfigPath("\settings.xml"), "ReadSet", "HotKey" & CType(i, String), "Ctrl+Alt+" & i)
             Me.GetControlInHotkey("CheckCtrl" & CStr(i)).Checked = False
             Me.GetControlInHotkey("CheckShift" & CStr(i)).Checked = False
             Me.GetControlInHotkey("CheckAlt" & CStr(i)).Checked = False
