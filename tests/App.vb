@@ -46,7 +46,18 @@ Public Module App
     End Sub
 
     Public Sub Click(c As Control)
-        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick")
+    End Sub
+
+    ''' <summary>
+    ''' The pointer comes over the control, as when a user reaches for a menu it opens.
+    ''' </summary>
+    Public Sub Hover(c As Control)
+        Raise(c, "OnMouseEnter")
+    End Sub
+
+    Private Sub Raise(c As Control, handler As String)
+        c.GetType().GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
     End Sub
 
     Private Iterator Function AllControls(c As Control) As IEnumerable(Of Control)

@@ -9,7 +9,7 @@ Public Class EbookTests
         IO.Directory.CreateDirectory(books)
         IO.File.WriteAllText(IO.Path.Combine(books, "Short Tale - Ann Author.txt"), "Once upon a time there was a short tale that ended soon.")
         App.Run(Sub()
-                    G.frm_Main.btnSwitch.GetType().GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(G.frm_Main.btnSwitch, {EventArgs.Empty})
+                    App.Hover(G.frm_Main.btnSwitch)
                     App.Click(G.frm_Main.freebookbtn)
                     G.EBookCtrl.LoadPage(1)
                 End Sub)
@@ -21,7 +21,7 @@ Public Class EbookTests
         App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
         App.Run(Sub()
-                    G.frm_Main.btnSwitch.GetType().GetMethod("OnMouseEnter", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(G.frm_Main.btnSwitch, {EventArgs.Empty})
+                    App.Hover(G.frm_Main.btnSwitch)
                     App.Click(G.frm_Main.docbtn)
                 End Sub)
     End Sub

@@ -4,17 +4,13 @@
 Public Class ReadingTests
     Private Const Text2 As String = "The first sentence is long enough to be read alone. The second one ends the text here."
 
-    Private Shared Sub Click(c As Control)
-        c.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function StartReading(text As String) As List(Of Integer)
         Dim starts As New List(Of Integer)
         App.Run(Sub()
                     G.DocsCtrl.rchtext.Text = text
                     G.DocsCtrl.rchtext.SelectionStart = 0
                     AddHandler G.DocsCtrl.rchtext.SelectionChanged, Sub() If G.DocsCtrl.rchtext.SelectionLength > 0 Then starts.Add(G.DocsCtrl.rchtext.SelectionStart)
-                    Click(G.frm_Main.btnPlay)
+                    App.Click(G.frm_Main.btnPlay)
                 End Sub)
         Return starts
     End Function
@@ -33,14 +29,14 @@ Public Class ReadingTests
     Public Sub PauseHoldsTheReadingResumeGoesOnStopEndsIt()
         Dim starts As List(Of Integer) = StartReading(Text2 & " " & Text2)
         Assert.True(App.WaitFor(Function() starts.Count >= 2))
-        App.Run(Sub() Click(G.frm_Main.btnPlay))
+        App.Run(Sub() App.Click(G.frm_Main.btnPlay))
         Assert.True(App.Run(Function() G.Voice.GetStatus() = ClsVoice.Status.Pausing And G.Config.IsReading And G.frm_Main.btnPlay.Direction = 0))
         Dim n As Integer = starts.Count
         Threading.Thread.Sleep(1000)
         Assert.Equal(n, App.Run(Function() starts.Count))
-        App.Run(Sub() Click(G.frm_Main.btnPlay))
+        App.Run(Sub() App.Click(G.frm_Main.btnPlay))
         Assert.True(App.WaitFor(Function() starts.Count > n))
-        App.Run(Sub() Click(G.frm_Main.btnStop))
+        App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
         Assert.True(App.Run(Function() G.DocsCtrl.rchtext.SelectionLength = 0 And G.Voice.GetStatus() = ClsVoice.Status.Ready))
     End Sub
@@ -50,12 +46,12 @@ Public Class ReadingTests
         Dim third As String = " A third sentence follows, to have three passages."
         Dim starts As List(Of Integer) = StartReading(Text2 & third)
         Assert.True(App.WaitFor(Function() starts.Count >= 1))
-        App.Run(Sub() Click(G.frm_Main.btnNext))
+        App.Run(Sub() App.Click(G.frm_Main.btnNext))
         Assert.True(App.WaitFor(Function() starts.Last >= Text2.IndexOf("The second")))
         Assert.True(App.WaitFor(Function() starts.Last < Text2.IndexOf("The second") + 20))
-        App.Run(Sub() Click(G.frm_Main.btnPrev))
+        App.Run(Sub() App.Click(G.frm_Main.btnPrev))
         Assert.True(App.WaitFor(Function() starts.Last < Text2.IndexOf("The second")))
-        App.Run(Sub() Click(G.frm_Main.btnStop))
+        App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
     End Sub
 
@@ -66,7 +62,7 @@ Public Class ReadingTests
         Assert.True(App.WaitFor(Function() G.Config.IsReading))
         Assert.Equal(7, App.Run(Function() G.Voice.Rate))
         App.Run(Sub()
-                    Click(G.frm_Main.btnStop)
+                    App.Click(G.frm_Main.btnStop)
                     G.frm_Main.gtbarSpeed.Value = 0
                 End Sub)
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
@@ -75,18 +71,18 @@ Public Class ReadingTests
     <Fact>
     Public Sub ChoosingAFreeVoiceChangesTheSpeakingVoice()
         Dim chosen As String = App.Run(Function()
-                                           Click(G.frm_Main.btnVoiceSelect)
+                                           App.Click(G.frm_Main.btnVoiceSelect)
                                            Dim combo As ComboBox = G.frm_Main.CombLocal
                                            Assert.Equal(G.VoiceLocal.Count, combo.Items.Count)
                                            combo.SelectedIndex = combo.Items.Count - 1
-                                           Click(G.frm_Main.btnfreevoiceselect)
+                                           App.Click(G.frm_Main.btnfreevoiceselect)
                                            Return combo.Text
                                        End Function)
         Assert.Equal(chosen, App.Run(Function() G.Voice.Voice.showname))
         Assert.Equal(App.Run(Function() G.Voice.Voice.shortshowname), App.Run(Function() G.frm_Main.btnVoiceSelect.Text))
         App.Run(Sub()
                     G.frm_Main.CombLocal.SelectedIndex = 0
-                    Click(G.frm_Main.btnfreevoiceselect)
+                    App.Click(G.frm_Main.btnfreevoiceselect)
                 End Sub)
     End Sub
 
@@ -98,9 +94,9 @@ Public Class ReadingTests
         Assert.False(App.Run(Function() G.Config.IsReading Or Application.OpenForms.OfType(Of FormAD).First().Btnlater.Enabled))
         Dim ad As FormAD = App.Run(Function() Application.OpenForms.OfType(Of FormAD).First())
         Assert.True(App.WaitFor(Function() ad.Btnlater.Enabled, 10))
-        App.Run(Sub() Click(ad.Btnlater))
+        App.Run(Sub() App.Click(ad.Btnlater))
         Assert.True(App.WaitFor(Function() G.Config.IsReading And Not ad.Visible))
-        App.Run(Sub() Click(G.frm_Main.btnStop))
+        App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
     End Sub
 
