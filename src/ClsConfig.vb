@@ -67,12 +67,20 @@ Public Class ClsConfig
         End Get
     End Property
 
+    ''' <summary>
+    ''' Mono's data binding follows a property's PropertyNameChanged event, not PropertyChanged, so
+    ''' these two events keep the buttons bound to IsReading and IsCanChangeVoiceSet in step.
+    ''' </summary>
+    Public Event IsReadingChanged As EventHandler
+    Public Event IsCanChangeVoiceSetChanged As EventHandler
+
     Public Property IsReading As Boolean
         Get
             Return _isReading
         End Get
         Set(value As Boolean)
             SetField(_isReading, value, "IsReading")
+            RaiseEvent IsReadingChanged(Me, EventArgs.Empty)
         End Set
     End Property
 
@@ -82,6 +90,7 @@ Public Class ClsConfig
         End Get
         Set(value As Boolean)
             SetField(_isCanChangeVoiceSet, value, "IsCanChangeVoiceSet")
+            RaiseEvent IsCanChangeVoiceSetChanged(Me, EventArgs.Empty)
         End Set
     End Property
 

@@ -175,7 +175,7 @@ Partial Class FrmFloatingbarSettings
         Me.Label57.Name = "Label57"
         Me.Label57.Size = New System.Drawing.Size(18, 15)
         Me.Label57.TabIndex = 57
-        Me.Label57.Text = "-1"
+        Me.Label57.Text = "0"
         '
         'GTrackBar3
         '

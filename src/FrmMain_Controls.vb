@@ -275,7 +275,8 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' A cloud document or e-book becomes a local copy in My Documents, and is shown there.
+    ''' A cloud document or e-book becomes a local copy in My Documents, and is shown there. Cancel
+    ''' at the save prompt leaves the editor and the list as they were.
     ''' </summary>
     Private Sub downloadText(ByVal strAddress As String, ByVal strTitle As String, ByVal strExtension As String)
         Dim target As String = G.Path.ConfigPath("\Documents\" & strTitle & ".txt")
@@ -283,7 +284,7 @@ Partial Public Class FrmMain
         SwitchToDocControl()
         G.DocsCtrl.g_filename = target
         G.DocsCtrl.loadfile(G.DocsCtrl.rchtext)
-        G.DocsCtrl.MyDocL.AddDoc("txt", strTitle, target)
+        If Not G.DocsCtrl.openerror Then G.DocsCtrl.MyDocL.AddDoc("txt", strTitle, target)
     End Sub
 
     ''' <summary>
