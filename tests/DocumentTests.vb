@@ -4,7 +4,7 @@ Imports System.IO.Compression
 ''' The My Documents panel: list, new, open (txt, pdf, docx), save, remove, switch, edit, find.
 ''' </summary>
 Public Class DocumentTests
-    Private Shared ReadOnly Dir As String = IO.Path.Combine(IO.Path.GetTempPath(), "rrdocs")
+    Private Shared ReadOnly Dir As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "rrdocs")
 
     Private Shared Function Shell(cmd As String) As Integer
         Dim p = Process.Start(New ProcessStartInfo("bash", "-c """ & cmd & """") With {.UseShellExecute = False})
