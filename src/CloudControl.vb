@@ -21,7 +21,9 @@ Public Class CloudControl
             Exit Sub
         End If
         loadBtnSkin()
-        InitCloudControl()
+        ' The panel is first shown after a login may have read the list, and StartWaiting clears
+        ' it, so the list is read again.
+        InitCloudControl(True)
     End Sub
     ''' <summary>
     ''' The first load passes ntype 0, so the selection always starts fresh. DoEvents lets the
@@ -181,6 +183,9 @@ Public Class CloudControl
     Private Sub DocList1_RequestTimeOut() Handles DocList1.RequestTimeOut
         ReadingState = False
         panel.Visible = False
+        ' Cleared as in the other empty views, so the next successful read opens the document
+        ' again and sets ReadingState.
+        g_address = ""
         showButtons(False)
         If (G.frm_Main.plMain.Controls.Contains(G.CloudCtrl)) Then
             RaiseEvent Reading_State(ReadingState)

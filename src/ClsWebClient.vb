@@ -31,6 +31,14 @@ Public Class ClsWebClient
            Return req
        End Function
 
+       ' A synchronous call has its response here, and CancelAsync cannot stop it anyway, so the
+       ' cancel wait ends now. Mono holds a pool thread for each registered wait, so waits left
+       ' to run out after every call use up the pool, and later requests stall until they do.
+       Protected Overrides Function GetWebResponse(ByVal request As WebRequest) As WebResponse
+           GetWebResponse = MyBase.GetWebResponse(request)
+           timeLock.Set()
+       End Function
+
        ' Callback invoked when the webrequest times out
        Private Sub TimeoutCallback(ByVal state As Object, ByVal timedOut As Boolean)
            ' timedOut is True when the wait expired rather than the event being signalled. Only

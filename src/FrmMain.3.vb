@@ -116,8 +116,8 @@ Partial Public Class FrmMain
 
     Private Sub fromCloudcopyToPath()
         ' The status timer is disposed so polling stops before the failure toast shows for 3000
-        ' ms.
-        getartstatusTimer.Dispose()
+        ' ms. An upload that fails before polling comes here too, and the first one finds no timer.
+        getartstatusTimer?.Dispose()
         g.EndGlobalWait(False)
         ClsToast.DisplayToast(Me, "Upload failed. Please try again.", 3000)
 
@@ -128,7 +128,7 @@ Partial Public Class FrmMain
         ' The cloud list is refreshed before the upload panel is shown, so the panel appears over
         ' current data.
         CloudCtrl.getCloudList()
-        CloudCtrl.DocList1_RefreshDocuments(False)
+        CloudCtrl.DocList1_RefreshDocuments()
         g.EndGlobalWait(False)
         uploadPanel.Visible = True
         Application.DoEvents()

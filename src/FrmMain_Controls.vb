@@ -297,7 +297,7 @@ Partial Public Class FrmMain
                                 If rst.articleid Is Nothing Then
                                     G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
                                 Else
-                                    getartstatusTimer = New Threading.Timer(AddressOf getartstatus, rst.articleid, 500, 1000)
+                                    getartstatusTimer = New Threading.Timer(AddressOf getartstatus, rst.articleid, 500, Threading.Timeout.Infinite)
                                 End If
                             End Sub)
         t.Start()
@@ -310,6 +310,10 @@ Partial Public Class FrmMain
             G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
         ElseIf st.status = "ready" Then
             G.Invoke.InvokeInMainThread(AddressOf fromUrlDownloadToPath)
+        Else
+            ' Asked again a second after each reply, so a slow reply does not stack up calls that
+            ' would each finish the upload.
+            getartstatusTimer.Change(1000, Threading.Timeout.Infinite)
         End If
     End Sub
 

@@ -712,7 +712,16 @@ Module G
         ''' the file or folder.
         ''' </summary>
         Public Shared Sub ProcessOpenFileOrDir(ByVal fileOrDirPath As String)
-            Dim t As New Thread(Sub() Process.Start(fileOrDirPath))
+            Dim t As New Thread(Sub()
+                                    Try
+                                        Process.Start(fileOrDirPath)
+                                    Catch ex As System.ComponentModel.Win32Exception
+                                        ' Mono's shell open of a URL throws even where xdg-open is
+                                        ' installed, so xdg-open is started by name. The quotes
+                                        ' keep a # in the URL.
+                                        Process.Start("xdg-open", """" & fileOrDirPath & """")
+                                    End Try
+                                End Sub)
             t.Start()
         End Sub
 
