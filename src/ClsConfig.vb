@@ -8,6 +8,12 @@ Public Class ClsConfig
     Implements INotifyPropertyChanged
 
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
+    ' Mono's simple bindings follow a property's own Changed event, not PropertyChanged. The
+    ' settings' font labels, which meClose builds the font from, and its preview, whose font is
+    ' written back when the window closes, need these.
+    Public Event FontNameChanged As EventHandler
+    Public Event FontSizeChanged As EventHandler
+    Public Event FontChanged As EventHandler
 
     Public Property IsNetVoice As Boolean
     Public Property IsLocalVoice As Boolean = True
@@ -118,6 +124,7 @@ Public Class ClsConfig
         End Get
         Set(value As String)
             SetField(_fontName, value, "FontName")
+            RaiseEvent FontNameChanged(Me, EventArgs.Empty)
         End Set
     End Property
 
@@ -127,6 +134,7 @@ Public Class ClsConfig
         End Get
         Set(value As Single)
             SetField(_fontSize, value, "FontSize")
+            RaiseEvent FontSizeChanged(Me, EventArgs.Empty)
         End Set
     End Property
 
@@ -136,6 +144,7 @@ Public Class ClsConfig
         End Get
         Set(value As Font)
             SetField(_font, value, "Font")
+            RaiseEvent FontChanged(Me, EventArgs.Empty)
         End Set
     End Property
 

@@ -15,6 +15,6 @@ Public Class Frmcheckupdate
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Process.Start(urllink)
+        G.Utils.ProcessOpenFileOrDir(urllink)
     End Sub
 End Class

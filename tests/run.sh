@@ -10,7 +10,8 @@ WORK=$(mktemp -d)
 D=$((100 + $$ % 800))
 Xvfb :$D -screen 0 1400x900x24 >/dev/null 2>&1 & XPID=$!
 P=$((18700 + $$ % 200))
-mono stubs/ApiServer/bin/Debug/net48/ApiServer.exe $P "$WORK/api" >/dev/null 2>&1 & APID=$!
+# The newest version of product 105 is the program's own (G.Com_Version), so the start's update check finds none.
+mono stubs/ApiServer/bin/Debug/net48/ApiServer.exe $P "$WORK/api" --latest 105=12.0.013 >/dev/null 2>&1 & APID=$!
 trap 'kill $XPID $APID 2>/dev/null' EXIT
 while [ ! -e /tmp/.X11-unix/X$D ]; do sleep 0.2; done
 sleep 1
