@@ -9,8 +9,11 @@ Public Class ClsConfig
 
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
     ' Mono's simple bindings follow a property's own Changed event, not PropertyChanged. The
-    ' settings' font labels, which meClose builds the font from, and its preview, whose font is
-    ' written back when the window closes, need these.
+    ' buttons bound to IsReading and IsCanChangeVoiceSet, the settings' font labels, which meClose
+    ' builds the font from, and its preview, whose font is written back when the window closes,
+    ' need these.
+    Public Event IsReadingChanged As EventHandler
+    Public Event IsCanChangeVoiceSetChanged As EventHandler
     Public Event FontNameChanged As EventHandler
     Public Event FontSizeChanged As EventHandler
     Public Event FontChanged As EventHandler
@@ -72,13 +75,6 @@ Public Class ClsConfig
             Return G.Voice.GetSupportFormats()
         End Get
     End Property
-
-    ''' <summary>
-    ''' Mono's data binding follows a property's PropertyNameChanged event, not PropertyChanged, so
-    ''' these two events keep the buttons bound to IsReading and IsCanChangeVoiceSet in step.
-    ''' </summary>
-    Public Event IsReadingChanged As EventHandler
-    Public Event IsCanChangeVoiceSetChanged As EventHandler
 
     Public Property IsReading As Boolean
         Get
