@@ -45,6 +45,28 @@ Public Module App
         _system.BeginInvoke(a)
     End Sub
 
+    ''' <summary>
+    ''' Two sentences, read as two passages.
+    ''' </summary>
+    Public Const Text2 As String = "The first sentence is long enough to be read alone. The second one ends the text here."
+
+    ''' <summary>
+    ''' Puts the text in the document panel and presses Play (on the UI thread).
+    ''' </summary>
+    Public Sub Play(text As String)
+        G.DocsCtrl.rchtext.Text = text
+        G.DocsCtrl.rchtext.SelectionStart = 0
+        Click(G.frm_Main.btnPlay)
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the free voice of the main window's list (on the UI thread).
+    ''' </summary>
+    Public Sub ChooseFreeVoice(index As Integer)
+        G.frm_Main.CombLocal.SelectedIndex = index
+        Click(G.frm_Main.btnfreevoiceselect)
+    End Sub
+
     Public Sub Click(c As Control)
         Raise(c, "OnClick")
     End Sub

@@ -70,8 +70,7 @@ Public Class FloatingbarTests
         App.Run(Sub() App.Click(bar.mainbtn))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
         App.Run(Sub()
-                    G.frm_Main.CombLocal.SelectedIndex = 0
-                    App.Click(G.frm_Main.btnfreevoiceselect)
+                    App.ChooseFreeVoice(0)
                     G.frm_Main.gtbarSpeed.Value = 0
                 End Sub)
     End Sub
@@ -144,10 +143,8 @@ Public Class FloatingbarTests
         Press("ctrl+shift+F11", G.frm_Main)
         Assert.True(App.WaitFor(Function() G.frm_Main.CombLocal.SelectedIndex = 1 And G.Voice.Voice.showname = G.frm_Main.CombLocal.Text))
         App.Run(Sub()
-                    G.frm_Main.CombLocal.SelectedIndex = 0
-                    App.Click(G.frm_Main.btnfreevoiceselect)
-                    G.DocsCtrl.rchtext.Text = "The pause hotkey holds this reading. It goes on after a resume."
-                    App.Click(G.frm_Main.btnPlay)
+                    App.ChooseFreeVoice(0)
+                    App.Play("The pause hotkey holds this reading. It goes on after a resume.")
                 End Sub)
         Assert.True(App.WaitFor(Function() G.Config.IsReading And G.frm_Main.btnPlay.Direction = 1 And Not G.frm_Main.btnPlay.isAnimating))
         Press("ctrl+shift+F12", G.frm_Main)

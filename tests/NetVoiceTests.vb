@@ -3,7 +3,6 @@
 ''' tts/index.php and the player, the daily quota, and the net path's failures.
 ''' </summary>
 Public Class NetVoiceTests
-    Private Const Text2 As String = "The first sentence is long enough to be read alone. The second one ends the text here."
 
     ''' <summary>
     ''' Chooses the language's first HD voice in the voice panel. The list voice/enumerate saved to
@@ -26,18 +25,7 @@ Public Class NetVoiceTests
     End Function
 
     Private Shared Sub BackToLocalVoice()
-        App.Run(Sub()
-                    G.frm_Main.CombLocal.SelectedIndex = G.Config.LocalVoiceIndex
-                    App.Click(G.frm_Main.btnfreevoiceselect)
-                End Sub)
-    End Sub
-
-    Private Shared Sub Play(text As String)
-        App.Run(Sub()
-                    G.DocsCtrl.rchtext.Text = text
-                    G.DocsCtrl.rchtext.SelectionStart = 0
-                    App.Click(G.frm_Main.btnPlay)
-                End Sub)
+        App.Run(Sub() App.ChooseFreeVoice(G.Config.LocalVoiceIndex))
     End Sub
 
     <Fact>
@@ -59,7 +47,7 @@ Public Class NetVoiceTests
         Dim onStart As ClsVoice.VoiceStartEventHandler = Sub() starts.Add(G.DocsCtrl.rchtext.SelectionStart)
         AddHandler G.Voice.VoiceStart, onStart
         Dim text As String = Text2 & " " & Text2
-        Play(text)
+        App.Run(Sub() App.Play(text))
         Assert.True(App.WaitFor(Function() starts.Count = 2, 30))
         App.Run(Sub() App.Click(G.frm_Main.btnPlay))
         Assert.True(App.Run(Function() G.Voice.GetStatus() = ClsVoice.Status.Pausing And G.Config.IsReading And G.frm_Main.btnPlay.Direction = 0))
@@ -80,7 +68,7 @@ Public Class NetVoiceTests
         Dim starts As Integer = 0
         Dim onStart As ClsVoice.VoiceStartEventHandler = Sub() starts += 1
         AddHandler G.Voice.VoiceStart, onStart
-        Play(Text2.Substring(0, Text2.IndexOf("The second")) & String.Join(" ", Enumerable.Repeat("many words", 500)) & ".")
+        App.Run(Sub() App.Play(Text2.Substring(0, Text2.IndexOf("The second")) & String.Join(" ", Enumerable.Repeat("many words", 500)) & "."))
         Assert.True(App.WaitFor(Function() Application.OpenForms.OfType(Of FrmReadLimited).Any(), 30))
         RemoveHandler G.Voice.VoiceStart, onStart
         Assert.False(App.Run(Function() G.Config.IsReading))
@@ -112,7 +100,7 @@ Public Class NetVoiceTests
         Try
             AddHandler G.Voice.VoiceEnd, onEnd
             G.Notification.AddListener("NC_NetError", G.frm_Main, onError)
-            Play(Text2)
+            App.Run(Sub() App.Play(Text2))
             Assert.True(App.WaitFor(Function() errors = 1 And Not G.Config.IsReading))
             Dim http As New Net.HttpListener
             http.Prefixes.Add(url)

@@ -2,15 +2,12 @@
 ''' Reading the document panel aloud in the main window with a free voice (espeak-ng stand-in).
 ''' </summary>
 Public Class ReadingTests
-    Private Const Text2 As String = "The first sentence is long enough to be read alone. The second one ends the text here."
 
     Private Shared Function StartReading(text As String) As List(Of Integer)
         Dim starts As New List(Of Integer)
         App.Run(Sub()
-                    G.DocsCtrl.rchtext.Text = text
-                    G.DocsCtrl.rchtext.SelectionStart = 0
                     AddHandler G.DocsCtrl.rchtext.SelectionChanged, Sub() If G.DocsCtrl.rchtext.SelectionLength > 0 Then starts.Add(G.DocsCtrl.rchtext.SelectionStart)
-                    App.Click(G.frm_Main.btnPlay)
+                    App.Play(text)
                 End Sub)
         Return starts
     End Function
@@ -80,10 +77,7 @@ Public Class ReadingTests
                                        End Function)
         Assert.Equal(chosen, App.Run(Function() G.Voice.Voice.showname))
         Assert.Equal(App.Run(Function() G.Voice.Voice.shortshowname), App.Run(Function() G.frm_Main.btnVoiceSelect.Text))
-        App.Run(Sub()
-                    G.frm_Main.CombLocal.SelectedIndex = 0
-                    App.Click(G.frm_Main.btnfreevoiceselect)
-                End Sub)
+        App.Run(Sub() App.ChooseFreeVoice(0))
     End Sub
 
     <Fact>

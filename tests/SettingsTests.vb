@@ -42,7 +42,6 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub OkAppliesTheFontColourReadingOptionAndVoiceToTheNextReading()
-        Const Text2 As String = "The first sentence is long enough to be read alone. The second one ends the text here."
         Dim f = Settings()
         App.Run(Sub()
                     For Each p In {(f.pictexttomp3, f.Panel2), (f.picdisplay, f.Panel3), (f.pichotkey, f.Panel4), (f.pictoolbar, f.Panel5), (f.picgeneral, f.Panel1)}
@@ -66,8 +65,7 @@ Public Class SettingsTests
                     f.RadioButton4.Checked = True
                     f.CmbReader.SelectedIndex = 1
                     App.Click(f.picok)
-                    G.DocsCtrl.rchtext.Text = Text2
-                    App.Click(G.frm_Main.btnPlay)
+                    App.Play(Text2)
                 End Sub)
         Assert.True(App.WaitFor(Function() G.Config.IsReading))
         Assert.True(App.Run(Function() G.Document.m_EndPos > Text2.IndexOf("second") And G.Voice.Voice.showname = voice))
@@ -80,8 +78,7 @@ Public Class SettingsTests
                     G.Config.FontName = "Arial"
                     G.Config.Font = New Font("Arial", 12)
                     G.frm_Main.SetColor()
-                    G.frm_Main.CombLocal.SelectedIndex = 0
-                    App.Click(G.frm_Main.btnfreevoiceselect)
+                    App.ChooseFreeVoice(0)
                 End Sub)
     End Sub
 
