@@ -259,14 +259,18 @@ Module G
     Public ReEnterSnFlag As Boolean = False
 
     ''' <summary>
-    ''' The A alias picks the ANSI export, so String arguments are passed as ANSI text.
+    ''' Stands in for shell32's ShellExecute, a Windows DLL not had here: opens lpFile the way the
+    ''' program's other links do, and answers above 32, as ShellExecute does on success.
     ''' </summary>
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Int32, _
+    Public Function ShellExecute(ByVal hwnd As Int32, _
                                   ByVal lpOperation As String, _
                                   ByVal lpFile As String, _
                                   ByVal lpParameters As String, _
                                   ByVal lpDirectory As String, _
                                   ByVal nShowCmd As Int32) As Int64
+        Utils.ProcessOpenFileOrDir(lpFile)
+        Return 42
+    End Function
 
 
     Public Delegate Sub upgradetongji()

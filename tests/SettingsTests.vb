@@ -138,7 +138,9 @@ Public Class SettingsTests
         Opens(G.URL_FreeUpgrade, Sub() App.Click(u.BtnUpgrade))
         Opens(G.URL_price, Sub() App.Click(u.BtnPrice))
         Shut(u)
-        Shut(Open(Of frmmp3update)(Sub() App.Click(G.frm_Main.btnMp3)))
+        Dim m = Open(Of frmmp3update)(Sub() App.Click(G.frm_Main.btnMp3))
+        Opens("www.vendor.example/order_pc.php", Sub() App.Click(m.BtnUpgrade))
+        Shut(m)
         Shut(Open(Of frmpeup)(Sub() App.Click(G.DocsCtrl.BtnPE)))
         Shut(Open(Of frmccup)(Sub() App.Click(G.DocsCtrl.BtnXML)))
     End Sub
