@@ -84,11 +84,13 @@ Partial Class EbookControl
         Me.rightPanel.Controls.Add(Me.NaT_download)
         Me.rightPanel.Dock = System.Windows.Forms.DockStyle.Fill
         Me.rightPanel.Name = "rightPanel"
+        Me.rightPanel.Size = New System.Drawing.Size(564, 638)
         '
         'RichTextBox1
         '
         Me.RichTextBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.RichTextBox1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.RichTextBox1.HideSelection = False
         Me.RichTextBox1.Location = New System.Drawing.Point(30, 80)
         Me.RichTextBox1.Name = "RichTextBox1"
         Me.RichTextBox1.ReadOnly = True

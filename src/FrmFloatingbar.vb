@@ -108,6 +108,7 @@ Public Class FrmFloatingbar
                 '离线发音人
                 If G.Config.LocalVoiceIndex < G.VoiceLocal.Count - 1 Then
                   G.Config.LocalVoiceIndex += 1
+                  G.GetVoiceIndex(False, G.VoiceLocal(G.Config.LocalVoiceIndex).showname)
                 Else
                   Exit Select
                 End If
@@ -115,6 +116,11 @@ Public Class FrmFloatingbar
                 '在线发音人
                 If G.Config.NetVoiceLangIndex < G.VoiceNet.Count - 1 Then
                   G.Config.NetVoiceLangIndex += 1
+                  ' The voice the settings window shows for the language is the one used.
+                  Dim lists As New ComboBox
+                  G.AddLangCombo(lists)
+                  G.AddNetVoiceCombo(lists, lists.Text)
+                  G.GetVoiceIndex(True, lists.Text)
                 Else
                   Exit Select
                 End If
@@ -474,6 +480,8 @@ Public Class FrmFloatingbar
           End If
         End If
         RTBMini.Text = clipboardtext
+        ' Mono keeps the caret where the last reading left it when the same text is set again.
+        RTBMini.SelectionStart = 0
         G.Document.setTotalString(RTBMini.Text)
         G.Document.setStartpos(RTBMini.SelectionStart)
         If G.Config.IsNetVoice = 0 Then		'Speak calls vol/speed functions document voice end then speak calls again. so all we need is change the sub.

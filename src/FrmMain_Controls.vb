@@ -276,15 +276,23 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' A cloud document or e-book becomes a local copy in My Documents, and is shown there. Cancel
-    ''' at the save prompt leaves the editor and the list as they were.
+    ''' at the save prompt, asked before the copy is written, leaves the editor, the list and the
+    ''' files as they were.
     ''' </summary>
     Private Sub downloadText(ByVal strAddress As String, ByVal strTitle As String, ByVal strExtension As String)
         Dim target As String = G.Path.ConfigPath("\Documents\" & strTitle & ".txt")
-        IO.File.Copy(strAddress, target, True)
+        Dim shown As String = G.DocsCtrl.g_filename
         SwitchToDocControl()
-        G.DocsCtrl.g_filename = target
+        G.DocsCtrl.g_filename = strAddress
         G.DocsCtrl.loadfile(G.DocsCtrl.rchtext)
-        If Not G.DocsCtrl.openerror Then G.DocsCtrl.MyDocL.AddDoc("txt", strTitle, target)
+        If G.DocsCtrl.openerror Then
+            G.DocsCtrl.g_filename = shown
+            Exit Sub
+        End If
+        IO.File.Copy(strAddress, target, True)
+        G.DocsCtrl.g_filename = target
+        G.DocsCtrl.m_Currentfile = target
+        G.DocsCtrl.MyDocL.AddDoc("txt", strTitle, target)
     End Sub
 
     ''' <summary>

@@ -56,6 +56,7 @@ Public Class EbookTests
         OpenShortTale()
         Assert.Equal("Do you want to save the file?", Download("Cancel"))
         Assert.True(App.Run(Function() G.DocsCtrl.rchtext.Text.StartsWith("Edited") And Not G.DocsCtrl.MyDocL.objDocInfo.Any(Function(d) d.address = target)))
+        Assert.False(IO.File.Exists(target))
         ShowBooks()
         Download("No")
         Assert.True(App.Run(Function() G.frm_Main.plMain.Controls.Contains(G.DocsCtrl) And G.DocsCtrl.rchtext.Text.StartsWith("Once upon") And G.DocsCtrl.MyDocL.objDocInfo(G.DocsCtrl.MyDocL.nDocIndex).address = target))

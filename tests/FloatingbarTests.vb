@@ -45,6 +45,15 @@ Public Class FloatingbarTests
         Assert.True(App.WaitFor(Function() G.Voice.GetStatus() = ClsVoice.Status.Pausing And bar.PlayBtn.Direction = 0 And bar.StopBtn.Enabled))
         App.Run(Sub() App.Click(bar.StopBtn))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
+        ' The same text again, once a reading has reached its second sentence: highlighted from its start.
+        App.Run(Sub() App.Click(bar.PlayBtn))
+        Assert.True(App.WaitFor(Function() bar.RTBMini.SelectedText = "then"))
+        App.Run(Sub() App.Click(bar.StopBtn))
+        Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
+        App.Run(Sub() App.Click(bar.PlayBtn))
+        Assert.True(App.WaitFor(Function() bar.RTBMini.SelectedText = "bar" And bar.RTBMini.SelectionStart = 4))
+        App.Run(Sub() App.Click(bar.StopBtn))
+        Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
         App.Run(Sub() App.Click(bar.DownBtn))
         Assert.Equal(310, App.Run(Function() bar.Height))
         App.Run(Sub() App.Click(bar.mainbtn))
@@ -81,18 +90,26 @@ Public Class FloatingbarTests
     End Sub
 
     <Fact>
-    Public Sub HotkeysSwitchBackAndPlayInTheMainWindow()
+    Public Sub HotkeysChangeTheBarsSpeakerSwitchBackAndPlayInTheMainWindow()
         Dim file As String = G.Path.ConfigPath("\settings.xml")
         G.Config.SetXML(file, "ReadSet", "HotKey1", "Ctrl+Shift+F5")
         G.Config.SetXML(file, "ReadSet", "HotKey3", "Ctrl+Shift+F6")
-        App.Run(Sub() ClsShortcut.SetHotkeys())
+        G.Config.SetXML(file, "ReadSet", "HotKey6", "Ctrl+Shift+F11")
+        App.Run(Sub()
+                    App.ChooseFreeVoice(0)
+                    G.Config.MoreHotKeyEnable = True
+                    ClsShortcut.SetHotkeys()
+                End Sub)
         Dim bar As FrmFloatingbar = ToBar()
+        Press("ctrl+shift+F11", bar)
+        Assert.True(App.WaitFor(Function() G.Voice.Voice.showname = G.VoiceLocal(1).showname))
         Press("ctrl+shift+F6", bar)
         Assert.True(App.WaitFor(Function() bar.IsDisposed And G.frm_Main.Visible))
         Press("ctrl+shift+F5", G.frm_Main)
         Assert.True(App.WaitFor(Function() G.Config.IsReading And G.frm_Main.btnPlay.Direction = 1))
         App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
+        App.Run(Sub() App.ChooseFreeVoice(0))
     End Sub
 
     <Fact>
