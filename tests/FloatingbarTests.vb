@@ -115,7 +115,7 @@ Public Class FloatingbarTests
     <Fact>
     Public Sub ASavedCombinationIsRegisteredAsItsModifiersAndKey()
         Dim file As String = G.Path.ConfigPath("\settings.xml")
-        Dim saved As String = IO.File.ReadAllText(file)
+        Dim saved As String = If(IO.File.Exists(file), IO.File.ReadAllText(file), "<settings />")
         G.Config.SetXML(file, "ReadSet", "HotKey1", "Ctrl+Shift+F5")
         G.Config.SetXML(file, "ReadSet", "HotKey2", "Alt+A")
         G.Config.SetXML(file, "ReadSet", "HotKey3", "")
@@ -135,7 +135,7 @@ Public Class FloatingbarTests
     <Fact>
     Public Sub TheOtherHotkeysActInTheMainWindow()
         Dim file As String = G.Path.ConfigPath("\settings.xml")
-        Dim saved As String = IO.File.ReadAllText(file)
+        Dim saved As String = If(IO.File.Exists(file), IO.File.ReadAllText(file), "<settings />")
         Dim more As Boolean = G.Config.MoreHotKeyEnable
         For Each i As Integer In {2, 4, 5, 6, 7}
             G.Config.SetXML(file, "ReadSet", "HotKey" & i, "Ctrl+Shift+F" & (i + 5))
