@@ -9,11 +9,12 @@ Public Class ClsConfig
 
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
     ' Mono's simple bindings follow a property's own Changed event, not PropertyChanged. The
-    ' buttons bound to IsReading and IsCanChangeVoiceSet, the settings' font labels, which meClose
-    ' builds the font from, and its preview, whose font is written back when the window closes,
-    ' need these.
+    ' buttons bound to IsReading and IsCanChangeVoiceSet, the settings' hotkey rows bound to
+    ' MoreHotKeyEnable, the font labels, which meClose builds the font from, and its preview,
+    ' whose font is written back when the window closes, need these.
     Public Event IsReadingChanged As EventHandler
     Public Event IsCanChangeVoiceSetChanged As EventHandler
+    Public Event MoreHotKeyEnableChanged As EventHandler
     Public Event FontNameChanged As EventHandler
     Public Event FontSizeChanged As EventHandler
     Public Event FontChanged As EventHandler
@@ -102,6 +103,7 @@ Public Class ClsConfig
         End Get
         Set(value As Boolean)
             SetField(_moreHotKeyEnable, value, "MoreHotKeyEnable")
+            RaiseEvent MoreHotKeyEnableChanged(Me, EventArgs.Empty)
         End Set
     End Property
 

@@ -7,6 +7,7 @@ Partial Public Class FrmMain
 
     Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
         DocsCtrl.btnnew_click(Nothing, Nothing)
+        If DocsCtrl.cancelflag Then Exit Sub
         DocsCtrl.rchtext.Text = Clipboard.GetText()
         Application.DoEvents()
 

@@ -467,6 +467,10 @@ Module G
 
         DocsCtrl = New DocsControl
         CloudCtrl = New CloudControl
+        ' Mono gives a text box its window when it is shown, outside its panel while the panel has
+        ' none, and never moves it in. The login fills the cloud panel before it is first shown, so
+        ' the panel's windows are made first.
+        Dim cloudWindows() As IntPtr = {CloudCtrl.Handle, CloudCtrl.rightPanel.Handle}
         EBookCtrl = New EbookControl
         Voice = New ClsVoice
         Document = New ClsDocument

@@ -74,9 +74,15 @@ Public Class CloudTests
     <Fact>
     Public Sub ARowIsReadAloudOpenedOnTheWebAndEditedAsALocalCopy()
         LogIn()
-        ShowCloudPanel(3)
+        LogOut()
+        Choose(G.frm_Main.cloudydocbtn)
+        LogIn()
         App.Run(Sub() App.Click(Rows()(2)))
         Assert.True(App.WaitFor(Function() G.CloudCtrl.panel.Text.StartsWith("Once upon a time") And G.frm_Main.btnPlay.Enabled))
+        ' X shows the text box, though the logins filled and emptied it before the panel was on the form.
+        Dim box As IntPtr = App.Run(Function() G.CloudCtrl.panel.Handle)
+        Dim x = Process.Start(New ProcessStartInfo("xwininfo", "-id " & box.ToInt64()) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Assert.Contains("IsViewable", x.StandardOutput.ReadToEnd())
         App.Run(Sub() App.Click(G.frm_Main.btnPlay))
         Assert.True(App.WaitFor(Function() G.Config.IsReading))
         App.Run(Sub() App.Click(G.frm_Main.btnStop))

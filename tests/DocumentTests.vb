@@ -117,9 +117,15 @@ Public Class DocumentTests
                     App.Click(G.DocsCtrl.Btnpaste)
                 End Sub)
         Assert.StartsWith("worldhello ", App.Run(Function() G.DocsCtrl.rchtext.Text))
+        App.Post(Sub()
+                     G.DocsCtrl.old_filetext = "saved"
+                     Clipboard.SetText("Pasted as a new document.")
+                     G.frm_Main.ToolStripMenuItem5.PerformClick()
+                 End Sub)
+        Assert.Equal("Do you want to save the file?", App.Answer("Cancel"))
+        Assert.StartsWith("worldhello ", App.Run(Function() G.DocsCtrl.rchtext.Text))
         App.Run(Sub()
                     G.DocsCtrl.old_filetext = G.DocsCtrl.rchtext.Text
-                    Clipboard.SetText("Pasted as a new document.")
                     G.frm_Main.ToolStripMenuItem5.PerformClick()
                 End Sub)
         Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text = "Pasted as a new document."))

@@ -123,6 +123,10 @@ Public Class SettingsTests
         App.Run(Sub() App.Click(G.frm_Main.btnhelp))
         Dim f = Open(Of FrmMainSettings)(Sub() G.frm_Main.SettingsToolStripMenuItem.PerformClick())
         App.Run(Sub()
+                    f.ChkEnableHotKey.Checked = False
+                    Assert.False(f.ComboBox4.Enabled Or f.CheckCtrl6.Enabled)
+                    f.ChkEnableHotKey.Checked = True
+                    Assert.True(f.ComboBox4.Enabled And f.CheckCtrl6.Enabled)
                     f.RadioButton4.Checked = True
                     f.ComboBox2.SelectedItem = "F8"
                     App.Click(f.piccancel)
