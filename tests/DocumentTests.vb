@@ -14,8 +14,10 @@ Public Class DocumentTests
 
     Private Shared Function MakeFiles() As String
         Directory.CreateDirectory(Dir)
-        File.WriteAllText(IO.Path.Combine(Dir, "note.txt"), "A plain note to read.")
+        ' Written once: the program may still hold a file it has read (Mono shares a file
+        ' Windows-style within the process).
         If Not File.Exists(IO.Path.Combine(Dir, "two.pdf")) Then
+            File.WriteAllText(IO.Path.Combine(Dir, "note.txt"), "A plain note to read.")
             Shell("cd " & Dir & " && printf 'Alpha page text.\\fBeta page text.\\n' | enscript -B -q -o - | ps2pdf - two.pdf && qpdf --encrypt pw pw 256 -- two.pdf locked.pdf")
             Using z = ZipFile.Open(IO.Path.Combine(Dir, "memo.docx"), ZipArchiveMode.Create)
                 Using w As New StreamWriter(z.CreateEntry("word/document.xml").Open())

@@ -22,14 +22,15 @@ Public Class FloatingbarTests
     End Sub
 
     ''' <summary>
-    ''' The text lands on the clipboard, as the bar's Ctrl+C leaves it, and the bar's Timer2 takes it.
+    ''' The text lands on the clipboard, as the bar's Ctrl+C leaves it, and the bar's Timer2 takes it
+    ''' (its tick turns the timer off first and takes the text after a DoEvents).
     ''' </summary>
     Private Shared Sub Copy(bar As FrmFloatingbar, text As String)
         App.Run(Sub()
                     Clipboard.SetText(text)
                     bar.Timer2.Enabled = True
                 End Sub)
-        Assert.True(App.WaitFor(Function() Not bar.Timer2.Enabled))
+        Assert.True(App.WaitFor(Function() Not bar.Timer2.Enabled And Not Environment.StackTrace.Contains("Timer2_Tick")))
     End Sub
 
     <Fact>
