@@ -16,7 +16,8 @@ Public Class AccountTests
 
     Private Shared Sub SignUp()
         App.Post(Sub() App.Click(G.frm_Main.btnLogin))
-        App.Run(Sub() App.Click(Form(Of FrmLogin).linkSignUp))
+        Dim l As FrmLogin = Form(Of FrmLogin)()
+        App.Run(Sub() App.Click(l.linkSignUp))
         Dim s As FrmSignup = Form(Of FrmSignup)()
         App.Post(Sub()
                      s.TextBox1.Text = "Reader"
@@ -47,7 +48,8 @@ Public Class AccountTests
                      l.TextBox2.Text = "secret"
                      App.Click(l.LoginBtn)
                  End Sub)
-        Assert.True(App.WaitFor(Function() G.IsLogin And G.frm_Main.btnLogin.Direction = 0 And Not l.Visible))
+        ' The login's cloud list has opened its document, so the log-out below does not read the list at the same time.
+        Assert.True(App.WaitFor(Function() G.IsLogin And G.frm_Main.btnLogin.Direction = 0 And Not l.Visible And G.CloudCtrl.ReadingState))
         Dim settings As String = G.Path.ConfigPath("\settings.xml")
         Assert.Equal(Email, G.Config.LoadXML(settings, "Active", "Email", ""))
         Assert.Equal("email", G.Config.LoadXML(settings, "Active", "logintype", ""))
@@ -65,7 +67,8 @@ Public Class AccountTests
         Dim api As New ClsAPIV2
         api.User_CreateUser("x" & Email, "secret", "Other", "nr12")
         App.Post(Sub() App.Click(G.frm_Main.btnLogin))
-        App.Run(Sub() App.Click(Form(Of FrmLogin).linkSignUp))
+        Dim l As FrmLogin = Form(Of FrmLogin)()
+        App.Run(Sub() App.Click(l.linkSignUp))
         Dim s As FrmSignup = Form(Of FrmSignup)()
         App.Post(Sub()
                      s.TextBox1.Text = "Other"
