@@ -119,15 +119,23 @@ Public Class CloudTests
         Assert.Equal(G.Msg_WantToUploadDoc, App.Answer("Yes"))
     End Sub
 
+    ''' <summary>
+    ''' The upload panel shows and the wait window's modal loop has ended, so a click no longer
+    ''' runs inside it, where the next open could not show the wait window again.
+    ''' </summary>
+    Private Shared Function UploadPanelShown() As Boolean
+        Return G.frm_Main.uploadPanel.Visible And Not RalveRel.My.MyProject.Forms.FrmWait.IsHandleCreated
+    End Function
+
     <Fact>
     Public Sub AnUploadBecomesACloudDocumentThatCanBeDeleted()
         LogIn()
         Upload()
-        Assert.True(App.WaitFor(Function() G.frm_Main.uploadPanel.Visible))
+        Assert.True(App.WaitFor(AddressOf UploadPanelShown))
         App.Run(Sub() App.Click(G.frm_Main.btnCloseInUpload))
         Assert.True(App.Run(Function() Not G.frm_Main.uploadPanel.Visible And G.frm_Main.plMain.Controls.Contains(G.DocsCtrl)))
         Upload()
-        Assert.True(App.WaitFor(Function() G.frm_Main.uploadPanel.Visible))
+        Assert.True(App.WaitFor(AddressOf UploadPanelShown))
         App.Run(Sub() App.Click(G.frm_Main.btnOpenInUpload))
         Assert.True(App.WaitFor(Function() Not G.frm_Main.uploadPanel.Visible And G.frm_Main.plMain.Controls.Contains(G.CloudCtrl) And Rows().Count = 5))
         App.Run(Sub() App.Click(Rows()(0)))
