@@ -14,25 +14,25 @@ Public Class AccountTests
         Return f
     End Function
 
-    Private Shared Sub SignUp()
+    Private Shared Function SignUp(name As String, mail As String) As FrmSignup
         App.Post(Sub() App.Click(G.frm_Main.btnLogin))
         Dim l As FrmLogin = Form(Of FrmLogin)()
         App.Run(Sub() App.Click(l.linkSignUp))
         Dim s As FrmSignup = Form(Of FrmSignup)()
         App.Post(Sub()
-                     s.TextBox1.Text = "Reader"
-                     s.TextBox2.Text = Email
+                     s.TextBox1.Text = name
+                     s.TextBox2.Text = mail
                      s.TextBox3.Text = "secret"
                      s.TextBox4.Text = "secret"
                      App.Click(s.kuangbtn)
                      App.Click(s.SignBtn)
                  End Sub)
-    End Sub
+        Return s
+    End Function
 
     <Fact>
     Public Sub SignUpLogInViewTheAccountAndLogOut()
-        SignUp()
-        Dim s As FrmSignup = Form(Of FrmSignup)()
+        Dim s As FrmSignup = SignUp("Reader", Email)
         Assert.True(App.WaitFor(Function() s.Panel4.Visible))
         App.Run(Sub() s.Close())
 
@@ -66,18 +66,7 @@ Public Class AccountTests
     Public Sub SignUpWithARegisteredEmailIsRefused()
         Dim api As New ClsAPIV2
         api.User_CreateUser("x" & Email, "secret", "Other", "nr12")
-        App.Post(Sub() App.Click(G.frm_Main.btnLogin))
-        Dim l As FrmLogin = Form(Of FrmLogin)()
-        App.Run(Sub() App.Click(l.linkSignUp))
-        Dim s As FrmSignup = Form(Of FrmSignup)()
-        App.Post(Sub()
-                     s.TextBox1.Text = "Other"
-                     s.TextBox2.Text = "x" & Email
-                     s.TextBox3.Text = "secret"
-                     s.TextBox4.Text = "secret"
-                     App.Click(s.kuangbtn)
-                     App.Click(s.SignBtn)
-                 End Sub)
+        Dim s As FrmSignup = SignUp("Other", "x" & Email)
         Assert.Equal(G.Msg_EmailExist, App.Answer("OK"))
         App.Run(Sub() s.Close())
     End Sub
