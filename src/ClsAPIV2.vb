@@ -65,9 +65,10 @@ Public Class ClsAPIV2
             Dim usertokenfailed As Boolean = False
             For i As Integer = 0 To 2
                 If params Is Nothing Then params = New System.Collections.Specialized.NameValueCollection()
-                If RequestToken IsNot Nothing And params.Get("requesttoken") Is Nothing Then params.Add("requesttoken", RequestToken)
-                If UserToken IsNot Nothing And params.Get("usertoken") Is Nothing Then
-                    params.Add("usertoken", UserToken)
+                ' Set again on each try, so a retry carries the token a refresh has just got.
+                If RequestToken IsNot Nothing Then params.Set("requesttoken", RequestToken)
+                If UserToken IsNot Nothing Then
+                    params.Set("usertoken", UserToken)
                 Else
                     If RecognKey IsNot Nothing And params.Get("recognkey") Is Nothing Then params.Add("recognkey", RecognKey)
                 End If

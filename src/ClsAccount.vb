@@ -8,7 +8,8 @@ Public Class ClsAccount
     Public Sub SaveLogin()
         Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "logintype", Config.LoginType)
         Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "Email", Config.UserEmail)
-        Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "Password", Config.UserPassword)
+        ' The password is kept encrypted for this Windows user, so the file never holds it in clear.
+        Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "Password", Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(Config.UserPassword), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
         Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "fbid", Config.FBId)
         Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "fbinfo", Config.FBInfo)
         Config.SetXML(Path.ConfigPath("\settings.xml"), "Active", "fbpic", Config.FBPicUrl)

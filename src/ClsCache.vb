@@ -27,17 +27,18 @@ Public Class ClsCache
         If Resdic_IdlePath.Count > 0 Then
             For Each item As KeyValuePair(Of String, String) In Resdic_IdlePath
                 ' An Obj entry whose objtype is "Image" or "Xml" is loaded as that kind here.
+                ' A path an Acquire call has loaded meanwhile is not loaded again.
                 If item.Value = "Image" Then
-                    Resdic_Image.Add(item.Key, Image.FromFile(item.Key))
+                    If Not Resdic_Image.ContainsKey(item.Key) Then Resdic_Image.Add(item.Key, Image.FromFile(item.Key))
                 ElseIf item.Value = "Xml" Then
                     Dim xmlobj As New Xml.XmlDocument
                     ' With no resolver, external DTDs and entities are not fetched.
                     xmlobj.XmlResolver = Nothing
                     xmlobj.Load(item.Key)
-                    Resdic_Xml.Add(item.Key, xmlobj)
+                    If Not Resdic_Xml.ContainsKey(item.Key) Then Resdic_Xml.Add(item.Key, xmlobj)
                 Else
                     ' Without a loader, the entry is dropped when the list is cleared.
-                    If dg IsNot Nothing Then
+                    If dg IsNot Nothing AndAlso Not Resdic_Obj.ContainsKey(item.Key) Then
                         Resdic_Obj.Add(item.Key, dg(item.Key, item.Value))
                     End If
                 End If

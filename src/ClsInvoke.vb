@@ -40,14 +40,20 @@ Public Class ClsInvoke
         Else
             isRunning = True
         End If
-        For Each dg As [Delegate] In idleDglist
-            dg.DynamicInvoke()
-        Next
-        idleDglist.Clear()
-        ' The handler runs once and is then removed; the next InvokeInIdle adds it again.
-        RemoveHandler Application.Idle, AddressOf Application_Idle
-        isAddIdleHander = False
-        isRunning = False
+        ' Each delegate leaves the list before it runs, so one it queues runs in this pass too,
+        ' and after one throws the rest still run on the next idle.
+        Try
+            While idleDglist.Count > 0
+                Dim dg As [Delegate] = idleDglist(0)
+                idleDglist.RemoveAt(0)
+                dg.DynamicInvoke()
+            End While
+            ' The handler runs once and is then removed; the next InvokeInIdle adds it again.
+            RemoveHandler Application.Idle, AddressOf Application_Idle
+            isAddIdleHander = False
+        Finally
+            isRunning = False
+        End Try
     End Sub
 
     Public Function InvokeInIdle(ByVal dg As [Delegate])

@@ -12,15 +12,18 @@ Public Class ClsTrigTimer
     Private isUsed As Boolean = False
 
     Private Sub OnTimerTick(ByVal state As Object)
-        If isUsed = False Then
+        ' The lock makes the timeout, Trig and Abort claim the timer one at a time; the callback
+        ' runs outside it, as it may wait for the thread that is calling Trig.
+        SyncLock Me
+            If isUsed Then Return
             isUsed = True
             ' Stops further ticks before the callback runs, so a slow callback is not entered
             ' again.
             timer.Change(-1, _timeout)
             isTimeOut = True
             timer.Dispose()
-            _cb.Invoke(Me, New EventArgs())
-        End If
+        End SyncLock
+        _cb.Invoke(Me, New EventArgs())
     End Sub
 
     Public Sub New(ByVal timeout As Integer, ByVal callback As EventHandler)
@@ -31,39 +34,46 @@ Public Class ClsTrigTimer
     End Sub
 
     Public Function Run()
-        If isUsed = False Then
-            ' Restarts the full countdown each call, so Run after Pause waits the whole timeout
-            ' again, not the time left.
-            timer.Change(_timeout, _timeout)
-        End If
+        SyncLock Me
+            If isUsed = False Then
+                ' Restarts the full countdown each call, so Run after Pause waits the whole timeout
+                ' again, not the time left.
+                timer.Change(_timeout, _timeout)
+            End If
+        End SyncLock
         Return Nothing
     End Function
 
     Public Function Pause()
-        If isUsed = False Then
-            timer.Change(-1, _timeout)
-        End If
+        SyncLock Me
+            If isUsed = False Then
+                timer.Change(-1, _timeout)
+            End If
+        End SyncLock
         Return Nothing
     End Function
 
     Public Function Trig()
-        If isUsed = False Then
+        SyncLock Me
+            If isUsed Then Return Nothing
             isUsed = True
             timer.Change(-1, _timeout)
-            ' Runs the callback on the caller's thread with Nothing as the EventArgs, and leaves
-            ' isTimeOut False.
-            _cb.Invoke(Me, Nothing)
-            timer.Dispose()
-        End If
+        End SyncLock
+        ' Runs the callback on the caller's thread with Nothing as the EventArgs, and leaves
+        ' isTimeOut False.
+        _cb.Invoke(Me, Nothing)
+        timer.Dispose()
         Return Nothing
     End Function
 
     Public Function Abort()
-        If isUsed = False Then
-            isUsed = True
-            timer.Change(-1, _timeout)
-            timer.Dispose()
-        End If
+        SyncLock Me
+            If isUsed = False Then
+                isUsed = True
+                timer.Change(-1, _timeout)
+                timer.Dispose()
+            End If
+        End SyncLock
         Return Nothing
     End Function
 End Class

@@ -39,6 +39,12 @@ Public Class ClsWebClient
            timeLock.Set()
        End Function
 
+       ' The same for an asynchronous call, so its wait does not run out and cancel a later call.
+       Protected Overrides Function GetWebResponse(ByVal request As WebRequest, ByVal result As IAsyncResult) As WebResponse
+           GetWebResponse = MyBase.GetWebResponse(request, result)
+           timeLock.Set()
+       End Function
+
        ' Callback invoked when the webrequest times out
        Private Sub TimeoutCallback(ByVal state As Object, ByVal timedOut As Boolean)
            ' timedOut is True when the wait expired rather than the event being signalled. Only

@@ -458,7 +458,12 @@ Module G
         Config.ChkSentence = CBool(Config.LoadXML(s, "ReadWindow", "SpellSen", "False"))
         Config.LoginType = Config.LoadXML(s, "Active", "logintype", "")
         Config.UserEmail = Config.LoadXML(s, "Active", "Email", "")
-        Config.UserPassword = Config.LoadXML(s, "Active", "Password", "")
+        Try
+            Config.UserPassword = Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(Config.LoadXML(s, "Active", "Password", "")), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            ' None saved, or not saved by this user: the login asks for it again.
+            Config.UserPassword = ""
+        End Try
         Config.FBId = Config.LoadXML(s, "Active", "fbid", "")
         Config.FBInfo = Config.LoadXML(s, "Active", "fbinfo", "")
         Config.FBPicUrl = Config.LoadXML(s, "Active", "fbpic", "")

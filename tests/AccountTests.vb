@@ -53,6 +53,7 @@ Public Class AccountTests
         Dim settings As String = G.Path.ConfigPath("\settings.xml")
         Assert.Equal(Email, G.Config.LoadXML(settings, "Active", "Email", ""))
         Assert.Equal("email", G.Config.LoadXML(settings, "Active", "logintype", ""))
+        Assert.DoesNotContain("secret", IO.File.ReadAllText(settings))
 
         App.Post(Sub() App.Click(G.frm_Main.btnLogin))
         Dim a As FrmAccount = Form(Of FrmAccount)()

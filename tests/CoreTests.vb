@@ -19,4 +19,19 @@ Public Class CoreTests
         Assert.Equal("Doctor Smith is in.", spoken)
     End Sub
 
+    <Fact>
+    Public Sub IdleWorkQueuedWhileIdleWorkRunsAndAnImageTakenBeforeItsIdleLoadBothGoThrough()
+        Dim ran As Boolean = False
+        Dim png As String = G.Path.AppPath("res\cloud\hintbox.png")
+        Dim cache As ClsCache = App.Run(Function()
+                                            Dim c As New ClsCache
+                                            c.PreLoad(png, ClsCache.LoadTypes.Image, ClsCache.LoadModes.Idle)
+                                            c.AcquireImage(png)
+                                            G.Invoke.InvokeInIdle(New MethodInvoker(Sub() G.Invoke.InvokeInIdle(New MethodInvoker(Sub() ran = True))))
+                                            Return c
+                                        End Function)
+        Assert.True(App.WaitFor(Function() ran))
+        Assert.NotNull(App.Run(Function() cache.AcquireImage(png)))
+    End Sub
+
 End Class

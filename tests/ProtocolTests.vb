@@ -37,10 +37,14 @@ Public Class ProtocolTests
 
     <Fact>
     Public Sub AnInvalidRequestTokenIsRefreshedOnceAndTheCallRetried()
-        Dim api = Serve(18614, "{""rst"":""ERROR_INVALIDREQUESTTOKEN""}", "{""rst"":""true"",""requesttoken"":""tok1""}", "{""rst"":""ERROR_USEREXIST""}")
+        Dim api = Serve(18614, "{""rst"":""ERROR_INVALIDREQUESTTOKEN""}", "{""rst"":""true"",""requesttoken"":""tok1""}", "{""rst"":""ERROR_USEREXIST""}",
+                        "{""rst"":""ERROR_INVALIDREQUESTTOKEN""}", "{""rst"":""true"",""requesttoken"":""tok2""}", "{""rst"":""ERROR_USEREXIST""}")
         Assert.Equal("ERROR_USEREXIST", api.User_CheckUserEmail("a@mail.com").rst)
         Assert.Equal("/v2/auth/requesttoken", Seen(1).Split("?"c)(0))
         Assert.Contains("requesttoken=tok1", Seen(2))
+        ' When tok1 has expired, the retry carries the new token, not tok1 again.
+        Assert.Equal("ERROR_USEREXIST", api.User_CheckUserEmail("a@mail.com").rst)
+        Assert.Contains("requesttoken=tok2", Seen(5))
     End Sub
 
     <Fact>
