@@ -403,6 +403,13 @@ Public Class DocsControl
                             Catch ex As Exception
 
                             End Try
+                            ' Not saved (Save As cancelled, or the write failed): kept as on Cancel.
+                            If old_filetext <> rch.Text Then
+                                cancelflag = True
+                                openerror = True
+                                IsLoadFile = False
+                                Return
+                            End If
 
                             IsNewFile = False
                             g_strLastDoc = m_Currentfile
@@ -543,6 +550,12 @@ Public Class DocsControl
                         Catch ex As Exception
 
                         End Try
+                        ' Not saved: nothing is opened over the edits, as on Cancel.
+                        If old_filetext <> rch.Text Then
+                            cancelflag = True
+                            openerror = True
+                            Exit Sub
+                        End If
 
                         g_strLastDoc = m_Currentfile
                         IsNewFile = False
@@ -651,6 +664,7 @@ Public Class DocsControl
         ' cancelled. In that case nothing is saved and m_Currentfile keeps its old value.
         If SFD.FileName = "" Then Exit Sub
 
+        Dim oldfile As String = m_Currentfile, oldname As String = g_filename
         m_Currentfile = SFD.FileName
         g_filename = m_Currentfile
         Try
@@ -670,7 +684,10 @@ Public Class DocsControl
             bIsTextChanged = False
 
         Catch ex As Exception
-
+            ' The document stays the one that was last written.
+            m_Currentfile = oldfile
+            g_filename = oldname
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "DallaRix")
         End Try
 
     End Sub
@@ -691,7 +708,7 @@ Public Class DocsControl
             old_filetext = rch.Text
             bIsTextChanged = False
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "DallaRix")
         End Try
 
     End Sub
@@ -724,15 +741,25 @@ Public Class DocsControl
                         Catch ex As Exception
 
                         End Try
+                        ' Not saved: the editor keeps the edits, as on Cancel.
+                        If old_filetext <> rch.Text Then
+                            IsNewFile = False
+                            cancelflag = True
+                            openerror = True
+                            Exit Sub
+                        End If
 
                         m_Currentfile = ""
                         rch.Text = ""
+                        old_filetext = ""
                         bIsTextChanged = False
+                        IsNewFile = True
                     Case MsgBoxResult.No
                         rch.Text = ""
                         m_Currentfile = ""
+                        old_filetext = ""
                         bIsTextChanged = False
-                        IsNewFile = False
+                        IsNewFile = True
                 End Select
             Else
                 m_Currentfile = ""
@@ -926,6 +953,8 @@ Public Class DocsControl
                         Catch ex As Exception
 
                         End Try
+                        ' Not saved: the file on disk lacks the edits, so nothing is uploaded.
+                        If old_filetext <> rchtext.Text Then Exit Sub
                         IsNewFile = False
                         g_strLastDoc = m_Currentfile
                     Case MsgBoxResult.No

@@ -59,8 +59,9 @@ Partial Public Class FrmMain
                         End If
 
 
-                        ' If saving throws, the exception is swallowed before this line, and the
-                        ' window stays open.
+                        ' A save that was cancelled or failed (the save showed why) leaves the
+                        ' window open.
+                        If G.DocsCtrl.old_filetext <> G.DocsCtrl.rchtext.Text Then Exit Sub
                         Me.Close()
                         G.EndApplication()
                     Catch ex As Exception

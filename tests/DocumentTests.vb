@@ -37,6 +37,19 @@ Public Class DocumentTests
         App.Answer("Open", IO.Path.Combine(MakeFiles(), file))
     End Sub
 
+    ''' <summary>
+    ''' Lists the note and clicks its row, without waiting.
+    ''' </summary>
+    Private Shared Function ClickNoteRow() As String
+        Dim f As String = IO.Path.Combine(MakeFiles(), "note.txt")
+        App.Run(Sub()
+                    G.DocsCtrl.MyDocL.AddDoc("txt", "note", f)
+                    G.DocsCtrl.g_filename = ""
+                End Sub)
+        App.Post(Sub() App.Click(G.DocsCtrl.MyDocL.FlowLayoutPanel1.Controls.Cast(Of Control).First(Function(b) b.Tag = f)))
+        Return f
+    End Function
+
     <Fact>
     Public Sub OpenReadsTextPdfAndWordFilesIntoTheEditorAndTheList()
         OpenThroughDialog("two.pdf")
@@ -135,13 +148,52 @@ Public Class DocumentTests
 
     <Fact>
     Public Sub NewAsksToSaveChangedTextThenEmptiesTheEditor()
-        App.Run(Sub()
-                    G.DocsCtrl.old_filetext = "saved"
-                    G.DocsCtrl.rchtext.Text = "changed"
-                End Sub)
+        App.Run(Sub() G.DocsCtrl.old_filetext = G.DocsCtrl.rchtext.Text)
+        Dim f As String = ClickNoteRow()
+        Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text = "A plain note to read."))
+        App.Run(Sub() G.DocsCtrl.rchtext.Text = "changed")
         App.Post(Sub() App.Click(G.DocsCtrl.Btnnew))
         Assert.Equal("Do you want to save the file?", App.Answer("No"))
         Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text = ""))
+        ' The emptied editor has nothing to save, and the note's row opens the note again.
+        App.Post(Sub() App.Click(G.DocsCtrl.MyDocL.FlowLayoutPanel1.Controls.Cast(Of Control).First(Function(b) b.Tag = f)))
+        Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text = "A plain note to read."))
+        ' Yes, then Cancel in Save As: nothing was saved, so the new text stays.
+        App.Run(Sub()
+                    App.Click(G.DocsCtrl.Btnnew)
+                    G.DocsCtrl.rchtext.Text = "typed"
+                End Sub)
+        App.Post(Sub() App.Click(G.DocsCtrl.Btnnew))
+        Assert.Equal("Do you want to save the file?", App.Answer("Yes"))
+        App.Answer("Cancel")
+        Assert.True(App.WaitFor(Function() G.DocsCtrl.rchtext.Text = "typed" And Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.Modal And x.Visible)))
+        App.Run(Sub() G.DocsCtrl.old_filetext = G.DocsCtrl.rchtext.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AFailedSaveIsToldAndTheEditsAreKept()
+        App.Run(Sub()
+                    G.DocsCtrl.m_Currentfile = "/missing-folder/edited.txt"
+                    G.DocsCtrl.old_filetext = "saved"
+                    G.DocsCtrl.rchtext.Text = "edited"
+                End Sub)
+        App.Post(Sub() App.Click(G.DocsCtrl.Btnnew))
+        Assert.Equal("Do you want to save the file?", App.Answer("Yes"))
+        Assert.Contains("missing-folder", App.Answer("OK"))
+        ClickNoteRow()
+        Assert.Equal("Do you want to save the file?", App.Answer("Yes"))
+        Assert.Contains("missing-folder", App.Answer("OK"))
+        Assert.True(App.WaitFor(Function() G.DocsCtrl.g_filename = ""))
+        App.Post(Sub() App.Click(G.DocsCtrl.UploadBtn))
+        Assert.StartsWith("You have to save the file first.", App.Answer("Yes"))
+        Assert.Contains("missing-folder", App.Answer("OK"))
+        ' No upload is offered, and the editor still holds the edits.
+        Threading.Thread.Sleep(1000)
+        Assert.True(App.Run(Function() G.DocsCtrl.rchtext.Text = "edited" And Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.Modal And x.Visible)))
+        App.Run(Sub()
+                    G.DocsCtrl.old_filetext = G.DocsCtrl.rchtext.Text
+                    G.DocsCtrl.m_Currentfile = ""
+                End Sub)
     End Sub
 
     <Fact>
