@@ -193,7 +193,7 @@ Public Class ClsDocument
                 Next
                 Dim tempstr As String
                 tempstr = Trim(tempTxt.Substring(Me.m_StartPos, m_EndPos - m_StartPos)).Replace(vbCr, "") '2010 5 9
-                tempstr = Trim(tempTxt.Substring(Me.m_StartPos, m_EndPos - m_StartPos)).Replace(vbLf, "") '2010 5 9
+                tempstr = tempstr.Replace(vbLf, "") '2010 5 9
                 '加一个判断，当temp只是 <><><><> 的标点时，那么跳过该段读下一段
                 If Trim(tempstr) = "" Then
                     m_StartPos = g_Posinfo(i)
@@ -448,7 +448,8 @@ jump3:
 
         txtstring = g_txtstring
         Me.g_Posinfo_total = g_Posinfo.Length - 1
-        If g_Posinfo(g_Posinfo.Length - 1) < txtstring.Length Then
+        ' With no boundaries the text's end becomes the only one.
+        If g_Posinfo.Length = 0 OrElse g_Posinfo(g_Posinfo.Length - 1) < txtstring.Length Then
             ReDim Preserve g_Posinfo(g_Posinfo_total + 1)
             g_Posinfo(g_Posinfo_total + 1) = txtstring.Length
         End If
@@ -463,8 +464,9 @@ jump3:
 
                     ' With boundaries {55, 120, 200} and Pos 130, the end becomes 119 and the
                     ' start 55.
+                    ' Past the last boundary, i ends at g_Posinfo.Length and the end is the last one.
                     For i = 0 To g_Posinfo.Length
-                        If Pos < g_Posinfo(i) Then
+                        If i = g_Posinfo.Length OrElse Pos < g_Posinfo(i) Then
                             If i = 0 Then
                                 m_StartPos = 0
                                 Return Mid(txtstring, m_StartPos + 1, m_EndPos - m_StartPos + 1)

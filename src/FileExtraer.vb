@@ -37,7 +37,7 @@ Public Class FileExtraer
                 Try
                     reader = New iTextSharp.text.pdf.PdfReader(pdfFullName, System.Text.Encoding.UTF8.GetBytes(ItextPassword))
                 Catch ex As Exception
-                    If e.Message = "Bad user password" Then
+                    If ex.Message = "Bad user password" Then
                         MsgBox("The password is incorrect. Please try again.", , "DallaRix")
                         ErrPDFflag = True
                         Return ""
@@ -46,14 +46,17 @@ Public Class FileExtraer
             End If
         End Try
         ErrPDFflag = False
-        For i As Integer = 1 To reader.NumberOfPages
-            ' A fresh strategy for each page. A reused one would keep adding earlier pages to
-            ' every later result.
-            Dim its As New iTextSharp.text.pdf.parser.SimpleTextExtractionStrategy()
-            ' Pages are joined with no separator.
-            strText &= iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(reader, i, its)
-        Next i
-        reader.Close()
+        Try
+            For i As Integer = 1 To reader.NumberOfPages
+                ' A fresh strategy for each page. A reused one would keep adding earlier pages to
+                ' every later result.
+                Dim its As New iTextSharp.text.pdf.parser.SimpleTextExtractionStrategy()
+                ' Pages are joined with no separator.
+                strText &= iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(reader, i, its)
+            Next i
+        Finally
+            reader.Close()
+        End Try
         Return strText
     End Function
     Public Shared Function OfficeExtraer(ByVal officeFullName As String) As String
@@ -71,6 +74,8 @@ Public Class FileExtraer
         process.StartInfo.CreateNoWindow = True
         process.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         process.Start()
+        ' The error stream is read alongside, so a converter that fills it is not left waiting.
+        Dim errRead As Threading.Tasks.Task(Of String) = process.StandardError.ReadToEndAsync()
 
         Dim bytesRead As Integer ' number of bytes read in current loop pass
         Dim mybuffer() As Byte = Nothing ' total number of bytes read from cmdline app
@@ -108,10 +113,12 @@ Public Class FileExtraer
             End If
         Loop
 
-        strErr = process.StandardError.ReadToEnd()
+        strErr = errRead.Result
 
         If mybuffer Is Nothing Then
             ' failure!
+            process.Close()
+            System.IO.File.Delete(tmpFile)
             Return Nothing
         Else
             ' Decoding everything at once keeps UTF-8 characters that span two 1024-byte

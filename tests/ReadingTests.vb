@@ -50,6 +50,13 @@ Public Class ReadingTests
         Assert.True(App.WaitFor(Function() starts.Last < Text2.IndexOf("The second")))
         App.Run(Sub() App.Click(G.frm_Main.btnStop))
         Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
+        ' A text with no sentence end has no boundaries: the passage before a word is the text.
+        Dim plain As String = "Words that go on and on with no full stop at the end of them so that the reading takes a while"
+        starts = StartReading(plain)
+        Assert.True(App.WaitFor(Function() starts.Count >= 2))
+        Assert.Equal(plain, App.Run(Function() G.Document.getPrevStr(starts.Last)))
+        App.Run(Sub() App.Click(G.frm_Main.btnStop))
+        Assert.True(App.WaitFor(Function() Not G.Config.IsReading))
     End Sub
 
     <Fact>
