@@ -212,9 +212,11 @@ Public Class CloudControl
                     Application.DoEvents()
                 End If
                 Dim Webclient As New ClsWebClient
-                ' Every open overwrites the same temp file. The Edit button later hands this path
-                ' on, which is why the actions check g_address against the selection.
-                Webclient.DownloadFileAsync(New Uri(address), G.Path.TempPath("cloudtemp.txt"))
+                ' The download goes to a file of its own and replaces the temp file only once it
+                ' has arrived, so the temp file always holds g_address's document. The Edit button
+                ' later hands this path on, which is why the actions check g_address against the
+                ' selection.
+                Webclient.DownloadFileAsync(New Uri(address), G.Path.TempPath("clouddown.txt"))
                 AddHandler Webclient.DownloadFileCompleted, Sub(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
                                                                 If (e.Cancelled Or e.Error IsNot Nothing) Then
                                                                     MsgBox("Download failed. Please try again.", MsgBoxStyle.OkOnly, "DallaRix")
@@ -223,6 +225,7 @@ Public Class CloudControl
                                                                     Exit Sub
                                                                 End If
 
+                                                                IO.File.Copy(G.Path.TempPath("clouddown.txt"), G.Path.TempPath("cloudtemp.txt"), True)
                                                                 Dim strRead As String = System.IO.File.ReadAllText(G.Path.TempPath("cloudtemp.txt"), System.Text.Encoding.UTF8)
                                                                 Me.panel.Text = strRead
                                                                 ' The net size is unchanged. Stepping through Size+1
@@ -296,8 +299,7 @@ Public Class CloudControl
                     If (g_address = DocList1.objDocInfo(DocList1.nDocIndex).address) Then
                         Dim strBookId As String = DocList1.objDocInfo(DocList1.nDocIndex).id
                         ' The first two ids make no server call, and the third uses the sample
-                        ' deletion call. In every case the entry is still removed from the list
-                        ' below.
+                        ' deletion call. In every case the entry is then removed from the list.
                         Select Case (strBookId)
                             Case "e0000001-0000-0000-0000-000000000000"
                                 Exit Select
@@ -309,10 +311,12 @@ Public Class CloudControl
                             Case Else
                                 G.APIV2.User_DeleteArt(DocList1.objDocInfo(DocList1.nDocIndex).id)
                         End Select
+                        ' Only an entry that was deleted leaves the list, so none comes back on a
+                        ' refresh.
+                        DocList1.RemoveDocByKey()
+                    Else
+                        MsgBox("The document cannot be found.", MsgBoxStyle.OkOnly)
                     End If
-                    ' This runs whenever the user confirmed, even when the selection does not
-                    ' match the loaded document.
-                    DocList1.RemoveDocByKey()
                 End If
             End If
         Catch ex As Exception
