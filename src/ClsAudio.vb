@@ -113,6 +113,12 @@ Public Class ClsAudio
                 Msize = fs.Read(bytes, 0, bytes.Length)
                 If Msize > 0 Then
                     RaiseEvent Mp3ConvertProgress(Fix(fs.Position), Fix(fs.Length))
+                    If Msize < bytes.Length Then
+                        ' The last, shorter chunk: only its own frames are encoded.
+                        ReDim Preserve bytes(Msize - 1)
+                        ReDim samples(Msize \ If(Is8bit, 1, 2) - 1)
+                        ReDim data(wavfmt.nChannels - 1, samples.Length \ wavfmt.nChannels - 1)
+                    End If
                     If wavfmt.nChannels = 1 Then
                         If Is8bit Then
                             For i As Integer = 0 To bytes.Length - 1

@@ -103,18 +103,21 @@ Public Class ClsPath
         On Error Resume Next
         Dim rk As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", False)
         Dim rk2 As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarixfree", False)
+        rk.Close()
         If rk2 Is Nothing Then
             Return My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VelteRel\Settings"
         Else
             Debug.Print(rk2.ToString)
             GetPathbyReg = rk2.GetValue("path")
+            rk2.Close()
         End If
     End Function
 
     Public Sub SetpathbyReg(path As String)
         Dim rk As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE", False)
-        Dim rk2 As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarix11\settingpath", False)
-        If rk2 Is Nothing Then
+        ' Opened writable, as the value is set.
+        Dim rk2 As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarix11\settingpath", True)
+        If rk2 IsNot Nothing Then
             SetDefaultValue(rk2, path)
         End If
     End Sub

@@ -38,6 +38,7 @@ Public Class ClsToast
         End Sub
 
         Private Sub tmptimerCallback(ByVal obj As Object)
+            tmptimer.Dispose()
             If Me.Parent IsNot Nothing Then
                 ' Removal must happen on the UI thread; a panel with no parent is left in place.
                 Me.Parent.Invoke(Sub()

@@ -561,7 +561,8 @@ Partial Public Class ClsVoice
     ''' a failed PlayBuffer sets the flag.
     ''' </summary>
     Private Sub WaitUntilPlayFinish()
-        While _audioPlayFinish = False
+        ' A thread stopped while loading plays nothing, so it stops waiting at once.
+        While _audioPlayFinish = False And Not _stopNetVoiceMgrIDList.Contains(Thread.CurrentThread.ManagedThreadId)
             Thread.Sleep(10)
         End While
     End Sub
@@ -576,6 +577,7 @@ Partial Public Class ClsVoice
         If _currentStatus <> Status.Ready Then
             Return
         End If
+        _isManualStop = False
         If voiceindex <> -1000 Then
             Me.VoiceIndex = voiceindex
         End If
@@ -593,6 +595,9 @@ Partial Public Class ClsVoice
                 ' stream.
                 _spvoice.AllowAudioOutputFormatChangesOnNextSet = False
                 _spvoice.AudioOutputStream = cpFileStream
+            ElseIf TypeOf _spvoice.AudioOutputStream Is SpFileStream Then
+                ' Back to the speakers after speaking to a file.
+                _spvoice.AudioOutputStream = New SpMMAudioOut
             End If
             voicedesc = _spvoice.Voice.GetDescription
 
@@ -701,15 +706,18 @@ Partial Public Class ClsVoice
                 cpFileStream.Open(filename, SpeechStreamFileMode.SSFMCreateForWrite, True)
                 _spvoice.AllowAudioOutputFormatChangesOnNextSet = False
                 _spvoice.AudioOutputStream = cpFileStream
+            ElseIf TypeOf _spvoice.AudioOutputStream Is SpFileStream Then
+                _spvoice.AudioOutputStream = New SpMMAudioOut
             End If
 
             _spvoice.AllowAudioOutputFormatChangesOnNextSet = False
             voicedesc = _spvoice.Voice.GetDescription
             Dim is22k As Boolean
-            ' A voice whose description contains "22k" gets 22 kHz output, any other gets 16 kHz.
-            ' Assigning the stream to itself applies the new format.
+            ' A voice whose description contains "22k" gets 22 kHz output, any other gets 16 kHz; a
+            ' file keeps the format asked for. Assigning the stream to itself applies the format.
             is22k = voicedesc.Contains("22k")
-            If is22k Then
+            If Not filename Is Nothing Then
+            ElseIf is22k Then
                 _spvoice.AudioOutputStream.Format.Type = SpeechAudioFormatType.SAFT22kHz16BitMono
             Else
                 _spvoice.AudioOutputStream.Format.Type = SpeechAudioFormatType.SAFT16kHz16BitMono
@@ -850,11 +858,11 @@ Partial Public Class ClsVoice
         Return _currentStatus
     End Function
     ''' <summary>
-    ''' Pausing twice is a no-op.
+    ''' Pausing twice, or with nothing speaking, is a no-op.
     ''' </summary>
     Public Sub PauseSpeak()
 
-        If _currentStatus = Status.Pausing Then 'do nothing
+        If _currentStatus = Status.Pausing Or _currentStatus = Status.Ready Then 'do nothing
             Return
         End If
         If Voice.isnetvoice = False Then
@@ -920,12 +928,14 @@ Partial Public Class ClsVoice
         Dim reg1 As Microsoft.Win32.RegistryKey, reg2 As Microsoft.Win32.RegistryKey, path As String
         reg1 = Registry.LocalMachine.OpenSubKey("SOFTWARE", False)
         reg2 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarix10", False)
+        reg1.Close()
         If reg2 Is Nothing Then
             path = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VelteRel\Settings"
             Return path
         End If
         Debug.Print(reg2.ToString)
         path = CStr(reg2.GetValue("apppath"))
+        reg2.Close()
         Return path
     End Function
     Public Sub New()
@@ -1207,7 +1217,7 @@ Partial Public Class ClsVoice
             Case "400a"
                 Return "Spanish_Bolivia"
             Case "440a"
-                Return "Spanish_Bolivia"
+                Return "Spanish_El_Salvador"
             Case "480a"
                 Return "Spanish_Honduras"
             Case "4c0a"
@@ -1219,7 +1229,7 @@ Partial Public Class ClsVoice
             Case "441"
                 Return "Swahili"
             Case "041d"
-                Return "Afrikaans"
+                Return "Swedish"
             Case "081d"
                 Return "Swedish"
             Case "449"
@@ -1254,6 +1264,8 @@ Partial Public Class ClsVoice
         If _currentStatus = Status.Pausing Then
             Return
         End If
+        ' The end of speech to a file is reported by the Speak or BeginSpeak call that wrote it.
+        If TypeOf _spvoice.AudioOutputStream Is SpFileStream Then Return
         _currentStatus = Status.Ready
         If Not cpFileStream Is Nothing Then
             cpFileStream.Close()

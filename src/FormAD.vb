@@ -66,7 +66,7 @@ Public Class FormAD
     ' G.tj runs asynchronously, so opening the page and resuming playback do not wait for it.
     tj.BeginInvoke(Nothing, Nothing)
 
-    ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+    ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
 
     Select Case g_FrmName
       Case "FrmMain"
@@ -90,7 +90,7 @@ Public Class FormAD
     Dim tj As New upgradetongji(AddressOf G.tj)
     tj.BeginInvoke(Nothing, Nothing)
 
-    ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+    ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
 
     Select Case g_FrmName
       Case "FrmMain"

@@ -153,6 +153,9 @@ Partial Public Class FrmMain
                 ebookreadstate(True)
                 NowPanel = 1
             Case 4
+                DocsCtrl.Dock = DockStyle.Fill
+                plMain.Controls.Add(DocsCtrl)
+                ebookreadstate(True)
                 NowPanel = 1
         End Select
 

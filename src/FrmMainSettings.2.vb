@@ -395,13 +395,12 @@ Partial Public Class FrmMainSettings
     End Sub
     Private Sub CmdFormatFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdFormatFont.Click
 
-        ' The dialog result is ignored. On cancel, FontDialog1 still holds the selection's font
-        ' and colour, so those are applied to the whole text.
+        ' Cancel leaves the preview and the font settings as they were.
         On Error Resume Next
         With Me.RTB_preview
             FontDialog1.Font = .SelectionFont
             FontDialog1.Color = .SelectionColor
-            FontDialog1.ShowDialog()
+            If FontDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             .SelectionStart = 0
             .SelectionLength = .Text.Length
             .SelectionFont = FontDialog1.Font

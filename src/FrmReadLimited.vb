@@ -43,7 +43,7 @@ Public Class FrmReadLimited
 
     Private Sub BtnUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
         ' Same page as PictureBox1_Click; keep both in step.
-        G.ShellExecute(Me.Handle, "Open", "http://www.voice-shop.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+        G.ShellExecute(Me.Handle, "Open", "http://www.voice-shop.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 
     Private Sub FrmReadLimited_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
@@ -58,6 +58,6 @@ Public Class FrmReadLimited
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        G.ShellExecute(Me.Handle, "Open", "http://www.voice-shop.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+        G.ShellExecute(Me.Handle, "Open", "http://www.voice-shop.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 End Class

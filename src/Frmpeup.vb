@@ -4,7 +4,7 @@ Public Class frmpeup
         ' BeginInvoke runs G.tj on a thread-pool thread, so the order page opens without waiting
         ' for it.
         upgradetongji.BeginInvoke(Nothing, Nothing)
-        ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+        ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 
     ''' <summary>
@@ -18,7 +18,7 @@ Public Class frmpeup
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
-        ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/howto.php?referp=pcbar&index=4", Nothing, Nothing, 0)
+        ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/howto.php?referp=pcbar&index=4", Nothing, Nothing, 1)
     End Sub
 
     Private Sub closebtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closebtn.Click

@@ -5,7 +5,7 @@ Public Class frmccup
         ' BeginInvoke runs the delegate on a pool thread, so the order page opens without waiting
         ' for it to finish.
         t.BeginInvoke(Nothing, Nothing)
-        G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+        G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 
     Private Sub Label44_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Label44.MouseDown
@@ -17,7 +17,7 @@ Public Class frmccup
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
-        G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/howto.php?referp=pcbar&index=12", Nothing, Nothing, 0)
+        G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/howto.php?referp=pcbar&index=12", Nothing, Nothing, 1)
     End Sub
 
     Private Sub closebtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closebtn.Click

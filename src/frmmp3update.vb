@@ -6,7 +6,7 @@ Public Class frmmp3update
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles BtnUpgrade.Click
         ' BeginInvoke runs G.tj on a pool thread, so the order page opens without waiting for it.
         Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
-        Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 0)
+        Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 
     ''' <summary>
@@ -20,7 +20,7 @@ Public Class frmmp3update
     End Sub
 
     Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles BtnVideo.Click
-        Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/howto.php?referp=pcbar&index=1", Nothing, Nothing, 0)
+        Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/howto.php?referp=pcbar&index=1", Nothing, Nothing, 1)
     End Sub
 
     Private Sub closebtn_Click(sender As Object, e As EventArgs) Handles closebtn.Click
