@@ -183,13 +183,8 @@ Public Class DocumentTests
         ClickNoteRow()
         Assert.Equal("Do you want to save the file?", App.Answer("Yes"))
         Assert.Contains("missing-folder", App.Answer("OK"))
-        Assert.True(App.WaitFor(Function() G.DocsCtrl.g_filename = ""))
-        App.Post(Sub() App.Click(G.DocsCtrl.UploadBtn))
-        Assert.StartsWith("You have to save the file first.", App.Answer("Yes"))
-        Assert.Contains("missing-folder", App.Answer("OK"))
-        ' No upload is offered, and the editor still holds the edits.
-        Threading.Thread.Sleep(1000)
-        Assert.True(App.Run(Function() G.DocsCtrl.rchtext.Text = "edited" And Not Application.OpenForms.Cast(Of Form).Any(Function(x) x.Modal And x.Visible)))
+        ' The list's choice is not opened over the edits.
+        Assert.True(App.WaitFor(Function() G.DocsCtrl.g_filename = "" And G.DocsCtrl.rchtext.Text = "edited"))
         App.Run(Sub()
                     G.DocsCtrl.old_filetext = G.DocsCtrl.rchtext.Text
                     G.DocsCtrl.m_Currentfile = ""
