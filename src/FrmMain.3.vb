@@ -153,10 +153,8 @@ Partial Public Class FrmMain
                 ebookreadstate(True)
                 NowPanel = 1
             Case 4
-                DocsCtrl.Dock = DockStyle.Fill
-                plMain.Controls.Add(DocsCtrl)
-                ebookreadstate(True)
-                NowPanel = 1
+                ' Nothing is shown yet, so the documents are docked and added as at start.
+                SwitchToMyDocControl()
         End Select
 
     End Sub
