@@ -108,15 +108,15 @@ Public Class ClsAudio
             ' Indexed by channel, then frame, and handed to the encoder 1024 frames at a time.
             Dim data(wavfmt.nChannels - 1, 1024 - 1) As Single
 
-            Dim Msize As Integer
+            Dim bytesRead As Integer
             While True
-                Msize = fs.Read(bytes, 0, bytes.Length)
-                If Msize > 0 Then
+                bytesRead = fs.Read(bytes, 0, bytes.Length)
+                If bytesRead > 0 Then
                     RaiseEvent Mp3ConvertProgress(Fix(fs.Position), Fix(fs.Length))
-                    If Msize < bytes.Length Then
+                    If bytesRead < bytes.Length Then
                         ' The last, shorter chunk: only its own frames are encoded.
-                        ReDim Preserve bytes(Msize - 1)
-                        ReDim samples(Msize \ If(Is8bit, 1, 2) - 1)
+                        ReDim Preserve bytes(bytesRead - 1)
+                        ReDim samples(bytesRead \ If(Is8bit, 1, 2) - 1)
                         ReDim data(wavfmt.nChannels - 1, samples.Length \ wavfmt.nChannels - 1)
                     End If
                     If wavfmt.nChannels = 1 Then
@@ -128,7 +128,7 @@ Public Class ClsAudio
                             Next
                             enc.Write(data)
                         Else
-                            Buffer.BlockCopy(bytes, 0, samples, 0, Msize)
+                            Buffer.BlockCopy(bytes, 0, samples, 0, bytesRead)
                             For i As Integer = 0 To samples.Length - 1
                                 ' Signed 16-bit audio is scaled into -1.0 to 1.0: -32768 -> -1.0,
                                 ' 32767 -> about 0.99997.
@@ -146,7 +146,7 @@ Public Class ClsAudio
                             Next
                             enc.Write(data)
                         Else
-                            Buffer.BlockCopy(bytes, 0, samples, 0, Msize)
+                            Buffer.BlockCopy(bytes, 0, samples, 0, bytesRead)
                             For i As Integer = 0 To samples.Length - 1 Step 2
                                 data(0, i / 2) = samples(i) / 32768.0F
                                 data(1, i / 2) = samples(i + 1) / 32768.0F
@@ -181,7 +181,7 @@ Public Class ClsAudio
             ' arrays below are sized from them.
             Dim err As UInt32 = Lame.Lame_encDll.beInitStream(conf, dwSamples, dwMP3Buffer, hLame)
             Dim samples(dwSamples - 1) As Short
-            Dim mp3file(dwMP3Buffer - 1) As Byte
+            Dim mp3Buffer(dwMP3Buffer - 1) As Byte
 
             Dim Is8bit As Boolean = True
 
@@ -199,32 +199,32 @@ Public Class ClsAudio
 
             Dim outstream = System.IO.File.Open(targetFileName, IO.FileMode.Create, IO.FileAccess.Write)
             fs.Seek(wavfmt.dataPosition, Global.System.IO.SeekOrigin.Begin)
-            Dim Msize As Integer
+            Dim bytesRead As Integer
             While True
-                Msize = fs.Read(fdata, 0, fdata.Length)
+                bytesRead = fs.Read(fdata, 0, fdata.Length)
 
-                If Msize > 0 Then
+                If bytesRead > 0 Then
                     RaiseEvent Mp3ConvertProgress(Fix(fs.Position), Fix(fs.Length))
-                    Dim dwRead As Integer = Msize / 2
+                    Dim dwRead As Integer = bytesRead / 2
                     If Is8bit Then
-                        dwRead = Msize
-                        For i As Integer = 0 To Msize - 1
+                        dwRead = bytesRead
+                        For i As Integer = 0 To bytesRead - 1
                             ' Widens 8-bit audio to the 16-bit range LAME receives: 0 -> -32768,
                             ' 255 -> 32512.
                             samples(i) = CSng(fdata(i) - 128) / 128 * 32768
                         Next
                     Else
                         ' Bytes are converted to a sample count, e.g. 4608 bytes -> 2304 samples.
-                        dwRead = Fix(Msize / 2)
-                        Buffer.BlockCopy(fdata, 0, samples, 0, Msize)
+                        dwRead = Fix(bytesRead / 2)
+                        Buffer.BlockCopy(fdata, 0, samples, 0, bytesRead)
                     End If
 
-                    err = Lame.Lame_encDll.beEncodeChunk(hLame, dwRead, samples, mp3file, dwMP3Buffer)
-                    outstream.Write(mp3file, 0, dwMP3Buffer)
+                    err = Lame.Lame_encDll.beEncodeChunk(hLame, dwRead, samples, mp3Buffer, dwMP3Buffer)
+                    outstream.Write(mp3Buffer, 0, dwMP3Buffer)
                 Else
                     ' Flushes the encoder's last frames before the stream handle is closed.
-                    err = Lame.Lame_encDll.beDeinitStream(hLame, mp3file, dwMP3Buffer)
-                    outstream.Write(mp3file, 0, dwMP3Buffer)
+                    err = Lame.Lame_encDll.beDeinitStream(hLame, mp3Buffer, dwMP3Buffer)
+                    outstream.Write(mp3Buffer, 0, dwMP3Buffer)
                     err = Lame.Lame_encDll.beCloseStream(hLame)
                     fs.Close()
                     ' The output must be closed before tagging, because UltraID3 reopens the file

@@ -10,7 +10,7 @@ Public Class ClsConfig
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
     ' Mono's simple bindings follow a property's own Changed event, not PropertyChanged. The
     ' buttons bound to IsReading and IsCanChangeVoiceSet, the settings' hotkey rows bound to
-    ' MoreHotKeyEnable, the font labels, which meClose builds the font from, and its preview,
+    ' MoreHotKeyEnable, the font labels, which SaveSettings builds the font from, and its preview,
     ' whose font is written back when the window closes, need these.
     Public Event IsReadingChanged As EventHandler
     Public Event IsCanChangeVoiceSetChanged As EventHandler

@@ -30,8 +30,8 @@ Public Class ClsInvoke
         Return True
     End Function
 
-    Dim idleDglist As New List(Of [Delegate])
-    Dim isAddIdleHander As Boolean = False
+    Dim idleDelegates As New List(Of [Delegate])
+    Dim isIdleHandlerAdded As Boolean = False
     Dim isRunning As Boolean = False
     Private Sub Application_Idle(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Blocks reentry if a queued delegate pumps messages and Idle fires again.
@@ -43,25 +43,25 @@ Public Class ClsInvoke
         ' Each delegate leaves the list before it runs, so one it queues runs in this pass too,
         ' and after one throws the rest still run on the next idle.
         Try
-            While idleDglist.Count > 0
-                Dim dg As [Delegate] = idleDglist(0)
-                idleDglist.RemoveAt(0)
+            While idleDelegates.Count > 0
+                Dim dg As [Delegate] = idleDelegates(0)
+                idleDelegates.RemoveAt(0)
                 dg.DynamicInvoke()
             End While
             ' The handler runs once and is then removed; the next InvokeInIdle adds it again.
             RemoveHandler Application.Idle, AddressOf Application_Idle
-            isAddIdleHander = False
+            isIdleHandlerAdded = False
         Finally
             isRunning = False
         End Try
     End Sub
 
     Public Function InvokeInIdle(ByVal dg As [Delegate])
-        If Not isAddIdleHander Then
-            isAddIdleHander = True
+        If Not isIdleHandlerAdded Then
+            isIdleHandlerAdded = True
             AddHandler Application.Idle, AddressOf Application_Idle
         End If
-        idleDglist.Add(dg)
+        idleDelegates.Add(dg)
         Return True
     End Function
 

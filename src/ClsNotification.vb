@@ -15,7 +15,7 @@ Public Class ClsNotification
             Me.Listener = listener
         End Sub
     End Class
-    Public Event Notification(NotifacationName As String, UserInfo As Object, SenderInfo As Object)
+    Public Event Notification(NotificationName As String, UserInfo As Object, SenderInfo As Object)
     Private _NotificationPackageList As New List(Of NotificationPackage)
 
     ''' <summary>

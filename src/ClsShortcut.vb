@@ -20,8 +20,8 @@ Public Class ClsShortcut
         Dim hkStr(10) As String
         Dim strPre(10) As String
         Dim Key(10) As String
-        Dim Res(10) As Integer
-        Dim ResKey(10) As Integer
+        Dim modifiers(10) As Integer
+        Dim virtualKeys(10) As Integer
         For i As Integer = 1 To 7
             hkStr(i) = G.Config.LoadXML(G.Path.ConfigPath("settings.xml"), "ReadSet", "HotKey" & i, "")
             ' The key is the text after the last "+", e.g. "Ctrl+Shift+F5" gives "F5" and the
@@ -30,32 +30,32 @@ Public Class ClsShortcut
             strPre(i) = Left(hkStr(i), Len(hkStr(i)) - Len(Key(i)) - 1)
 
             ' Flags follow RegisterHotKey: Alt 1, Ctrl 2, Shift 4. "Ctrl+Shift" gives 6.
-            If InStr(hkStr(i), "Ctrl") <> 0 Then Res(i) = Res(i) Xor 2
-            If InStr(hkStr(i), "Shift") <> 0 Then Res(i) = Res(i) Xor 4
-            If InStr(hkStr(i), "Alt") <> 0 Then Res(i) = Res(i) Xor 1
+            If InStr(hkStr(i), "Ctrl") <> 0 Then modifiers(i) = modifiers(i) Xor 2
+            If InStr(hkStr(i), "Shift") <> 0 Then modifiers(i) = modifiers(i) Xor 4
+            If InStr(hkStr(i), "Alt") <> 0 Then modifiers(i) = modifiers(i) Xor 1
             If Key(i) = "Add" Then
-                ResKey(i) = 107
+                virtualKeys(i) = Keys.Add
             ElseIf Key(i) = "Subtract" Then
-                ResKey(i) = 109
+                virtualKeys(i) = Keys.Subtract
             ElseIf Key(i) = "Left" Then
-                ResKey(i) = 37
+                virtualKeys(i) = Keys.Left
             ElseIf Key(i) = "Up" Then
-                ResKey(i) = 38
+                virtualKeys(i) = Keys.Up
             ElseIf Key(i) = "Right" Then
-                ResKey(i) = 39
+                virtualKeys(i) = Keys.Right
             ElseIf Key(i) = "Down" Then
-                ResKey(i) = 40
+                virtualKeys(i) = Keys.Down
             ElseIf Key(i) = "PageUp" Then
-                ResKey(i) = 33
+                virtualKeys(i) = Keys.PageUp
             ElseIf Key(i) = "PageDown" Then
-                ResKey(i) = 34
+                virtualKeys(i) = Keys.PageDown
             Else
                 If Key(i).Length > 1 And Left(Key(i), 1) = "F" Then
                     ' Function keys map to virtual key codes from 112, so "F5" gives 116.
-                    ResKey(i) = CInt(Right(Key(i), Len(Key(i)) - 1)) + 111
+                    virtualKeys(i) = CInt(Right(Key(i), Len(Key(i)) - 1)) + 111
                 Else
                     ' Single characters use their character code, so "A" gives 65.
-                    ResKey(i) = Asc(Key(i))
+                    virtualKeys(i) = Asc(Key(i))
                 End If
             End If
         Next
@@ -63,22 +63,22 @@ Public Class ClsShortcut
         ' disappear when MoreHotKeyEnable is off.
         UnregisterHotkeys()
         If G.Config.MoreHotKeyEnable = True Then
-            WinAPI.RegisterHotKey(FrmSystem.Handle, 11115, Res(4), ResKey(4))
-            WinAPI.RegisterHotKey(FrmSystem.Handle, 11116, Res(5), ResKey(5))
-            WinAPI.RegisterHotKey(FrmSystem.Handle, 11117, Res(6), ResKey(6))
+            WinAPI.RegisterHotKey(FrmSystem.Handle, 11115, modifiers(4), virtualKeys(4))
+            WinAPI.RegisterHotKey(FrmSystem.Handle, 11116, modifiers(5), virtualKeys(5))
+            WinAPI.RegisterHotKey(FrmSystem.Handle, 11117, modifiers(6), virtualKeys(6))
         End If
-        WinAPI.RegisterHotKey(FrmSystem.Handle, 11114, Res(1), ResKey(1))
-        WinAPI.RegisterHotKey(FrmSystem.Handle, 11113, Res(2), ResKey(2))
-        WinAPI.RegisterHotKey(FrmSystem.Handle, 11112, Res(3), ResKey(3))
-        WinAPI.RegisterHotKey(FrmSystem.Handle, 11118, Res(7), ResKey(7))
+        WinAPI.RegisterHotKey(FrmSystem.Handle, 11114, modifiers(1), virtualKeys(1))
+        WinAPI.RegisterHotKey(FrmSystem.Handle, 11113, modifiers(2), virtualKeys(2))
+        WinAPI.RegisterHotKey(FrmSystem.Handle, 11112, modifiers(3), virtualKeys(3))
+        WinAPI.RegisterHotKey(FrmSystem.Handle, 11118, modifiers(7), virtualKeys(7))
     End Sub
     ''' <summary>
     ''' Every action is posted as NC_HotKey with the action name as SenderInfo. Ids not listed do
     ''' nothing.
     ''' </summary>
-    Public Shared Sub DoFunctions(ByVal wk_id As Long)
+    Public Shared Sub DoFunctions(ByVal hotkeyId As Long)
         On Error Resume Next
-        Select Case wk_id
+        Select Case hotkeyId
             Case 11117
                 G.Notification.Post("NC_HotKey", "HK_Type_ChangeSpeaker")
             Case 11112

@@ -4,7 +4,7 @@ Public Class ClsToast
     Private Class ToastPanel
         Inherits Panel
 
-        Private tmptimer As Threading.Timer
+        Private removeTimer As Threading.Timer
 
         Public Sub New(ByVal text As String, ByVal duration As Integer)
             Dim lbl As New Label()
@@ -33,12 +33,12 @@ Public Class ClsToast
             lbl.AutoSize = False
             lbl.Dock = DockStyle.Fill
 
-            ' A period of -1 fires once after duration milliseconds on a thread-pool thread.
-            tmptimer = New System.Threading.Timer(AddressOf tmptimerCallback, Nothing, duration, -1)
+            ' An infinite period fires once after duration milliseconds on a thread-pool thread.
+            removeTimer = New System.Threading.Timer(AddressOf removeTimerCallback, Nothing, duration, Threading.Timeout.Infinite)
         End Sub
 
-        Private Sub tmptimerCallback(ByVal obj As Object)
-            tmptimer.Dispose()
+        Private Sub removeTimerCallback(ByVal obj As Object)
+            removeTimer.Dispose()
             If Me.Parent IsNot Nothing Then
                 ' Removal must happen on the UI thread; a panel with no parent is left in place.
                 Me.Parent.Invoke(Sub()

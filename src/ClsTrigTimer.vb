@@ -19,7 +19,7 @@ Public Class ClsTrigTimer
             isUsed = True
             ' Stops further ticks before the callback runs, so a slow callback is not entered
             ' again.
-            timer.Change(-1, _timeout)
+            timer.Change(Threading.Timeout.Infinite, _timeout)
             isTimeOut = True
             timer.Dispose()
         End SyncLock
@@ -29,8 +29,8 @@ Public Class ClsTrigTimer
     Public Sub New(ByVal timeout As Integer, ByVal callback As EventHandler)
         _timeout = timeout
         _cb = callback
-        ' A due time of -1 creates the timer stopped, so nothing fires until Run.
-        timer = New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf OnTimerTick), Nothing, -1, _timeout)
+        ' An infinite due time creates the timer stopped, so nothing fires until Run.
+        timer = New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf OnTimerTick), Nothing, Threading.Timeout.Infinite, _timeout)
     End Sub
 
     Public Function Run()
@@ -47,7 +47,7 @@ Public Class ClsTrigTimer
     Public Function Pause()
         SyncLock Me
             If isUsed = False Then
-                timer.Change(-1, _timeout)
+                timer.Change(Threading.Timeout.Infinite, _timeout)
             End If
         End SyncLock
         Return Nothing
@@ -57,7 +57,7 @@ Public Class ClsTrigTimer
         SyncLock Me
             If isUsed Then Return Nothing
             isUsed = True
-            timer.Change(-1, _timeout)
+            timer.Change(Threading.Timeout.Infinite, _timeout)
         End SyncLock
         ' Runs the callback on the caller's thread with Nothing as the EventArgs, and leaves
         ' isTimeOut False.
@@ -70,7 +70,7 @@ Public Class ClsTrigTimer
         SyncLock Me
             If isUsed = False Then
                 isUsed = True
-                timer.Change(-1, _timeout)
+                timer.Change(Threading.Timeout.Infinite, _timeout)
                 timer.Dispose()
             End If
         End SyncLock

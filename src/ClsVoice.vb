@@ -143,7 +143,7 @@ Partial Public Class ClsVoice
     ''' <summary>
     ''' Clamped to 0..100.
     ''' </summary>
-    Public Property Volumne() As Integer
+    Public Property Volume() As Integer
         Get
             Return _volume
         End Get
@@ -229,9 +229,9 @@ Partial Public Class ClsVoice
             Dim fpath As String = G.Path.ConfigPath("\netvoices.xml")
             Dim xmld As New XmlDocument
             Dim xmlcategories As XmlElement
-            Dim xmlroot As XmlElement
+            Dim xmlvoice As XmlElement
             Dim xmlchild As XmlText
-            Dim xmlchildattr As XmlNode
+            Dim xmlindex As XmlNode
             Dim xmlinfo As XmlNode
             Dim xmllangc As XmlNode
             Dim xmlkey As XmlNode
@@ -242,19 +242,19 @@ Partial Public Class ClsVoice
             xmld.AppendChild(xmlcategories)
 
             For i = 0 To result.voicelist.Length - 1
-                xmlroot = xmld.CreateElement("", "voice" & CStr(i), "")
+                xmlvoice = xmld.CreateElement("", "voice" & CStr(i), "")
                 xmlinfo = xmld.CreateTextNode(result.voicelist(i).vname)
                 ' A langc or vkey that is not a valid XML name makes CreateNode throw, and the
                 ' whole file write is abandoned.
-                xmlchildattr = xmld.CreateNode(XmlNodeType.Element, "", "index-" & result.voicelist(i).vindex, "") 'can't have number at the beginning of xml attribute, so do a translation
+                xmlindex = xmld.CreateNode(XmlNodeType.Element, "", "index-" & result.voicelist(i).vindex, "") 'can't have number at the beginning of xml attribute, so do a translation
                 xmllangc = xmld.CreateNode(XmlNodeType.Element, "", result.voicelist(i).vlangc, "")
                 xmlkey = xmld.CreateNode(XmlNodeType.Element, "", result.voicelist(i).vkey, "")
-                xmlroot.AppendChild(xmlinfo)
-                xmlroot.AppendChild(xmlchildattr)
-                xmlroot.AppendChild(xmllangc)
-                xmlroot.AppendChild(xmlkey)
+                xmlvoice.AppendChild(xmlinfo)
+                xmlvoice.AppendChild(xmlindex)
+                xmlvoice.AppendChild(xmllangc)
+                xmlvoice.AppendChild(xmlkey)
 
-                xmld.ChildNodes.Item(0).AppendChild(xmlroot)
+                xmld.ChildNodes.Item(0).AppendChild(xmlvoice)
             Next
             xmld.Save(fpath)
         Catch ex As Exception
@@ -269,8 +269,8 @@ Partial Public Class ClsVoice
     Private Sub GetNetVoice()
         Dim result As ClsAPIV2.VoiceListStc
         Dim baseindex As Integer
-        Dim tmp() As String
-        Dim tmp2() As String
+        Dim nameParts() As String
+        Dim keyParts() As String
         Try
             result.voicelist = ReadNetVoice()
             If Not result.voicelist Is Nothing Then
@@ -288,7 +288,7 @@ Partial Public Class ClsVoice
                 For i As Integer = 0 To result.voicelist.Length - 1
 
                     _voicelist(i + baseindex) = New VoiceItem
-                    tmp = result.voicelist(i).vname.Split(","c)
+                    nameParts = result.voicelist(i).vname.Split(","c)
 
                     With _voicelist(i + baseindex)
                         .id = result.voicelist(i).vindex
@@ -297,18 +297,18 @@ Partial Public Class ClsVoice
                         ' A description in three comma parts gives display name and vendor. A key
                         ' in three "_" parts gives gender ("f" Female, anything else Male) and age
                         ' ("a" Adult, "k" Kids, otherwise unset).
-                        If tmp.Length = 3 Then
-                            .vendor = tmp(2)
-                            tmp2 = result.voicelist(i).vkey.Split("_"c)
-                            If tmp2.Length = 3 Then
-                                If tmp2(0) = "f" Then
+                        If nameParts.Length = 3 Then
+                            .vendor = nameParts(2)
+                            keyParts = result.voicelist(i).vkey.Split("_"c)
+                            If keyParts.Length = 3 Then
+                                If keyParts(0) = "f" Then
                                     .gender = "Female"
                                 Else
                                     .gender = "Male"
                                 End If
-                                If tmp2(1) = "a" Then
+                                If keyParts(1) = "a" Then
                                     .age = "Adult"
-                                ElseIf tmp2(1) = "k" Then
+                                ElseIf keyParts(1) = "k" Then
                                     .age = "Kids"
                                 End If
                             Else
@@ -316,7 +316,7 @@ Partial Public Class ClsVoice
                                 .gender = "Female"
                             End If
                             .language = GetNetVoiceLanguageName(result.voicelist(i).vlangc)
-                            .shortshowname = tmp(0)
+                            .shortshowname = nameParts(0)
                             .showname = .shortshowname
                         Else
                             .vendor = "VelteRel"
@@ -343,9 +343,9 @@ Partial Public Class ClsVoice
     ''' GetVoices order, which the Voice and VoiceIndex setters rely on when they pick the SAPI
     ''' voice by the same index.
     ''' </summary>
-    Public Function Voices(Optional ByVal reflashVoice As Boolean = False) As VoiceItem()
+    Public Function Voices(Optional ByVal refresh As Boolean = False) As VoiceItem()
         Try
-            If _voicelist Is Nothing Or reflashVoice Then
+            If _voicelist Is Nothing Or refresh Then
                 Dim tokens As ISpeechObjectTokens = _spvoice.GetVoices()
                 If tokens.Count > 0 Then
                     ReDim _voicelist(tokens.Count - 1)
@@ -377,9 +377,7 @@ Partial Public Class ClsVoice
                                 .shortshowname = .name.Replace(.vendor, "").Trim
                                 .shortshowname = .shortshowname.Replace("_HQ", "").Trim
                             Catch ex As Exception
-                                Dim tmp As String
-                                tmp = .name.Trim
-                                .shortshowname = tmp
+                                .shortshowname = .name.Trim
                             End Try
 
                             ' For example, "Kate,  US English" with two spaces after the comma.
@@ -512,7 +510,6 @@ Partial Public Class ClsVoice
             Return 'If we get a nothing string, it means this is the last sentence in the file
         End If
         CurrentSentenceBuffer.str = nextstr
-        ' Existing reason applies; the pause runs before every prefetch request.
         Thread.Sleep(200) 'sleep 200 here to prevent request too fast to api will cause api error
 
         FillCurrentBuffer()
@@ -525,7 +522,7 @@ Partial Public Class ClsVoice
     ''' reported as manual along with a network-error notification.
     ''' </summary>
     Private Sub PlayBuffer(ByVal buffer() As Byte)
-        Dim playbuffer() As Byte
+        Dim bufferCopy() As Byte
         Dim mgrID As Integer = Threading.Thread.CurrentThread.ManagedThreadId
         If _stopNetVoiceMgrIDList.Contains(mgrID) Then
             Debug.Print("play buffer return" & CStr(mgrID))
@@ -551,10 +548,10 @@ Partial Public Class ClsVoice
         _audioPlayFinish = False
         G.Invoke.InvokeInMainThread(New MethodInvoker(Sub() RaiseEvent VoiceStart()))
 
-        ReDim playbuffer(0 To buffer.Length - 1)
+        ReDim bufferCopy(0 To buffer.Length - 1)
 
-        System.Array.Copy(buffer, playbuffer, buffer.Length)
-        _audio.PlayAudioBuffer(playbuffer, libZPlay.TStreamFormat.sfMp3)
+        System.Array.Copy(buffer, bufferCopy, buffer.Length)
+        _audio.PlayAudioBuffer(bufferCopy, libZPlay.TStreamFormat.sfMp3)
     End Sub
     ''' <summary>
     ''' Blocks the speaking thread, polling every 10 ms, with no timeout. Only AudioStoppedEvent or
@@ -925,17 +922,17 @@ Partial Public Class ClsVoice
     ''' </summary>
     Public Function GetAPPPathbyReg() As String
         On Error Resume Next
-        Dim reg1 As Microsoft.Win32.RegistryKey, reg2 As Microsoft.Win32.RegistryKey, path As String
+        Dim reg1 As Microsoft.Win32.RegistryKey, appKey As Microsoft.Win32.RegistryKey, path As String
         reg1 = Registry.LocalMachine.OpenSubKey("SOFTWARE", False)
-        reg2 = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarix10", False)
+        appKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Dallarix10", False)
         reg1.Close()
-        If reg2 Is Nothing Then
+        If appKey Is Nothing Then
             path = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\VelteRel\Settings"
             Return path
         End If
-        Debug.Print(reg2.ToString)
-        path = CStr(reg2.GetValue("apppath"))
-        reg2.Close()
+        Debug.Print(appKey.ToString)
+        path = CStr(appKey.GetValue("apppath"))
+        appKey.Close()
         Return path
     End Function
     Public Sub New()
@@ -948,9 +945,7 @@ Partial Public Class ClsVoice
     ''' Any key not listed returns an empty language name.
     ''' </summary>
     Private Function GetNetVoiceLanguageName(ByVal key As String) As String
-        Dim tmp1 As String
-        tmp1 = key
-        Select Case tmp1
+        Select Case key
             Case "en_us"
                 Return "US English"
             Case "en_uk"
@@ -986,16 +981,14 @@ Partial Public Class ClsVoice
     ''' leading zero; unknown codes return "".
     ''' </summary>
     Private Function GetLocalVoiceLanguageName(ByVal key As String) As String
-        Dim tmp As String
-        Dim tmp1 As String
-        tmp = key.Split(";"c)(0)
-        If tmp Is Nothing Then
+        Dim langCode As String
+        langCode = key.Split(";"c)(0)
+        If langCode Is Nothing Then
             Return ""
         End If
-        tmp = tmp.ToLower
-        tmp1 = tmp
+        langCode = langCode.ToLower
 
-        Select Case tmp1
+        Select Case langCode
             Case "436"
                 Return "Afrikaans"
             Case "041c"

@@ -7,7 +7,7 @@ Imports System.Threading
 ''' </summary>
 Public Class ClsWebClient
        Inherits WebClient
-       Private timeLock As Object = New System.Threading.ManualResetEvent(False)
+       Private responseDone As Object = New System.Threading.ManualResetEvent(False)
 
        ' Public property for users so that they can set the timeout property after instantiation.
        Public Property timeOutms() As Integer = 30000
@@ -25,9 +25,9 @@ Public Class ClsWebClient
            ' Now register for call back in case the webrequest times out. This will trigger the callback
            ' which will cancel the webrequest if required.
            ' First reset the manual event so that the Wait method will block.
-           timeLock.Reset()
+           responseDone.Reset()
            ' Now register for the callback that will fire in case the webrequest times out.
-           ThreadPool.RegisterWaitForSingleObject(timeLock, New System.Threading.WaitOrTimerCallback(AddressOf TimeoutCallback), Nothing, timeOutms, True)
+           ThreadPool.RegisterWaitForSingleObject(responseDone, New System.Threading.WaitOrTimerCallback(AddressOf TimeoutCallback), Nothing, timeOutms, True)
            Return req
        End Function
 
@@ -36,13 +36,13 @@ Public Class ClsWebClient
        ' to run out after every call use up the pool, and later requests stall until they do.
        Protected Overrides Function GetWebResponse(ByVal request As WebRequest) As WebResponse
            GetWebResponse = MyBase.GetWebResponse(request)
-           timeLock.Set()
+           responseDone.Set()
        End Function
 
        ' The same for an asynchronous call, so its wait does not run out and cancel a later call.
        Protected Overrides Function GetWebResponse(ByVal request As WebRequest, ByVal result As IAsyncResult) As WebResponse
            GetWebResponse = MyBase.GetWebResponse(request, result)
-           timeLock.Set()
+           responseDone.Set()
        End Function
 
        ' Callback invoked when the webrequest times out

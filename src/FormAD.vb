@@ -62,9 +62,8 @@ Public Class FormAD
   End Sub
 
   Private Sub picorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnorder.Click
-    Dim tj As New upgradetongji(AddressOf G.tj)
     ' G.tj runs asynchronously, so opening the page and resuming playback do not wait for it.
-    tj.BeginInvoke(Nothing, Nothing)
+    Call (New upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
 
     ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
 
@@ -87,8 +86,7 @@ Public Class FormAD
   ''' Same steps as picorder_Click; keep both handlers in step.
   ''' </summary>
   Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-    Dim tj As New upgradetongji(AddressOf G.tj)
-    tj.BeginInvoke(Nothing, Nothing)
+    Call (New upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
 
     ShellExecute(Me.Handle, "Open", "http://www.textvoice.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
 

@@ -40,7 +40,7 @@ Public Class FrmFbLogin
         If Not e.Url.AbsoluteUri.Contains("login_success.html?code=") Then Exit Sub
         fbcode = e.Url.Query.Substring(e.Url.Query.IndexOf("code=") + 5)
         getaccess()
-        getfbtken()
+        getfbinfo()
         If fbauthtoken = "" Then Exit Sub
         fbresult = Newtonsoft.Json.JsonConvert.DeserializeObject(Of fbinfo)(G.Config.FBInfo)
         G.Config.LoginType = "fb"
@@ -84,17 +84,12 @@ Public Class FrmFbLogin
 
     End Sub
 
-    Private Sub getfbtken()
+    Private Sub getfbinfo()
 
         ' This needs getaccess to have run first. The raw /me JSON is stored unparsed.
         If fbauthtoken <> "" Then
             Dim client As Net.WebClient = New Net.WebClient
-            Dim url As String
-            Dim json As String
-
-            url = "https://graph.facebook.com/me?access_token=" & fbauthtoken
-            json = client.DownloadString(url)
-            G.Config.FBInfo = json
+            G.Config.FBInfo = client.DownloadString("https://graph.facebook.com/me?access_token=" & fbauthtoken)
         End If
 
     End Sub

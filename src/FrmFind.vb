@@ -10,7 +10,7 @@ Public Class FrmFind
 
         On Error Resume Next
 
-        Dim lCount As Long
+        Dim lFound As Long
         Dim lStart As Long
         Dim SearchAttributes As Integer
 
@@ -28,10 +28,10 @@ Public Class FrmFind
         If (cmdFind.Text = "&Find") Then
 
             'find the text
-            lCount = G.DocsCtrl.rchtext.Find(TxtFind.Text, 0, -1, CType(SearchAttributes, RichTextBoxFinds))
+            lFound = G.DocsCtrl.rchtext.Find(TxtFind.Text, 0, -1, CType(SearchAttributes, RichTextBoxFinds))
 
             'reset the search button
-            If (lCount = -1) Then
+            If (lFound = -1) Then
 
                 MsgBox("Text not found.", , "DallaRix")
                 cmdFind.Text = "&Find"
@@ -39,7 +39,7 @@ Public Class FrmFind
             Else
 
                 ' Mono's Find does not select the match, so it is selected here.
-                G.DocsCtrl.rchtext.Select(CInt(lCount), TxtFind.Text.Length)
+                G.DocsCtrl.rchtext.Select(CInt(lFound), TxtFind.Text.Length)
                 'set focus back to the rich text window and change the search button to find next
                 G.DocsCtrl.rchtext.Focus()
                 ' From here the next click continues from the end of this match.
@@ -53,10 +53,10 @@ Public Class FrmFind
             lStart = G.DocsCtrl.rchtext.SelectionStart + G.DocsCtrl.rchtext.SelectionLength
 
             'find the text
-            lCount = G.DocsCtrl.rchtext.Find(TxtFind.Text, CInt(lStart), -1, CType(SearchAttributes, RichTextBoxFinds))
+            lFound = G.DocsCtrl.rchtext.Find(TxtFind.Text, CInt(lStart), -1, CType(SearchAttributes, RichTextBoxFinds))
 
             'reset the search button
-            If (lCount = -1) Then
+            If (lFound = -1) Then
 
                 MsgBox("The specified region has been searched.", , "DallaRix")
                 ' Resetting the caption makes the next click start again from the top of the
@@ -65,7 +65,7 @@ Public Class FrmFind
 
             Else
 
-                G.DocsCtrl.rchtext.Select(CInt(lCount), TxtFind.Text.Length)
+                G.DocsCtrl.rchtext.Select(CInt(lFound), TxtFind.Text.Length)
                 'set the focus back to the rich text window
                 G.DocsCtrl.rchtext.Focus()
 

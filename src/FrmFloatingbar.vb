@@ -7,8 +7,7 @@ Public Class FrmFloatingbar
   Dim g_strClipTmp As String
   Dim ismouseover As Integer
   Dim IsMsgShowing As Boolean = False
-  Dim we As ClsVoice.VoiceRequestNext = AddressOf getNextString
-  Dim msgb As Microsoft.VisualBasic.MsgBoxResult = 0
+  Dim requestNext As ClsVoice.VoiceRequestNext = AddressOf getNextString
   Dim msg As System.Windows.Forms.MessageBox
 
 
@@ -22,7 +21,7 @@ Public Class FrmFloatingbar
     RemoveHandler G.Voice.VoiceEnd, AddressOf documentvoiceend
 
     RemoveHandler G.Voice.VoiceHighLight, AddressOf documenthighlight
-    RemoveHandler G.TextPre.pe_highlight, AddressOf documentH
+    RemoveHandler G.TextPre.pe_highlight, AddressOf documenthighlighted
     RemoveHandler G.Voice.VoicePreparing, AddressOf documentPrepare
     RemoveHandler G.Voice.VoiceStart, AddressOf documentStart
     RemoveHandler G.Voice.VoicePausing, AddressOf voicepause
@@ -40,9 +39,8 @@ Public Class FrmFloatingbar
   End Sub
 
   Private Sub FrmMiniboard_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-    ' GCL_STYLE is -26 and 131072 is CS_DROPSHADOW, so this adds a drop shadow to the borderless
-    ' window's class.
-    WinAPI.SetClassLong(Me.Handle, -26, WinAPI.GetClassLong(Me.Handle, -26) Or 131072)
+    ' This adds a drop shadow to the borderless window's class.
+    WinAPI.SetClassLong(Me.Handle, WinAPI.GCL_STYLE, WinAPI.GetClassLong(Me.Handle, WinAPI.GCL_STYLE) Or WinAPI.CS_DROPSHADOW)
 
     PlayBtn.SetPositiveImage(G.Path.AppPath("res\floatingbar\play_on.png"), G.Path.AppPath("res\floatingbar\play_up.png"), G.Path.AppPath("res\floatingbar\play_down.png"), G.Path.AppPath("res\floatingbar\play_dis.png"), Nothing, Nothing)
     PlayBtn.SetNegativeImage(G.Path.AppPath("res\floatingbar\pause_on.png"), G.Path.AppPath("res\floatingbar\pause_up.png"), G.Path.AppPath("res\floatingbar\pause_down.png"), G.Path.AppPath("res\floatingbar\pause_dis.png"), Nothing, Nothing)
@@ -68,7 +66,7 @@ Public Class FrmFloatingbar
 
     AddHandler G.Voice.VoiceEnd, AddressOf documentvoiceend
     AddHandler G.Voice.VoiceHighLight, AddressOf documenthighlight
-    AddHandler G.TextPre.pe_highlight, AddressOf documentH
+    AddHandler G.TextPre.pe_highlight, AddressOf documenthighlighted
     AddHandler G.Voice.VoicePreparing, AddressOf documentPrepare
     AddHandler G.Voice.VoiceStart, AddressOf documentStart
     AddHandler G.Voice.VoicePausing, AddressOf voicepause
@@ -93,12 +91,11 @@ Public Class FrmFloatingbar
     _isHotKeyEnabled = True
   End Sub
 
-  Private Sub Notification(ByVal NotifacationName As String, ByVal UserInfo As Object, ByVal SenderInfo As Object)
-    Debug.Print("ms: " & NotifacationName)
-    Select Case NotifacationName
+  Private Sub Notification(ByVal NotificationName As String, ByVal UserInfo As Object, ByVal SenderInfo As Object)
+    Debug.Print("ms: " & NotificationName)
+    Select Case NotificationName
       Case "NC_HotKey"
-        Dim hotKeyString As String = CType(SenderInfo, String)
-        Select Case hotKeyString
+        Select Case CType(SenderInfo, String)
           Case "HK_Type_ChangeSpeaker"
             '只允许在声音选择框可以操作的时候才能进行变换发音人的动作
             If settingbtn.Enabled Then
@@ -117,10 +114,10 @@ Public Class FrmFloatingbar
                 If G.Config.NetVoiceLangIndex < G.VoiceNet.Count - 1 Then
                   G.Config.NetVoiceLangIndex += 1
                   ' The voice the settings window shows for the language is the one used.
-                  Dim lists As New ComboBox
-                  G.AddLangCombo(lists)
-                  G.AddNetVoiceCombo(lists, lists.Text)
-                  G.GetVoiceIndex(True, lists.Text)
+                  Dim voiceCombo As New ComboBox
+                  G.AddLangCombo(voiceCombo)
+                  G.AddNetVoiceCombo(voiceCombo, voiceCombo.Text)
+                  G.GetVoiceIndex(True, voiceCombo.Text)
                 Else
                   Exit Select
                 End If
@@ -133,12 +130,12 @@ Public Class FrmFloatingbar
           Case "HK_Type_ToMp3"
             Application.DoEvents()
             g_strClipTmp = RTBMini.Text
-            ' This simulates Ctrl+C (17 is Ctrl, 67 is C, flag 2 is key-up) in the program that
+            ' This simulates Ctrl+C (flag 2 is key-up) in the program that
             ' has the selection, so the selected text lands on the clipboard.
-            WinAPI.keybd_event(17, 0, 0, 0)
-            WinAPI.keybd_event(67, 0, 0, 0)
-            WinAPI.keybd_event(67, 0, 2, 0)
-            WinAPI.keybd_event(17, 0, 2, 0)
+            WinAPI.keybd_event(Keys.ControlKey, 0, 0, 0)
+            WinAPI.keybd_event(Keys.C, 0, 0, 0)
+            WinAPI.keybd_event(Keys.C, 0, 2, 0)
+            WinAPI.keybd_event(Keys.ControlKey, 0, 2, 0)
             Timer2.Enabled = True
             ' The sleep gives the other program time to answer the copy. The DoEvents after it
             ' lets Timer2's pending tick run, so clipboardtext is filled before the buttons below
@@ -151,10 +148,10 @@ Public Class FrmFloatingbar
           Case "HK_Type_PlayAndStop"
             Application.DoEvents()
             g_strClipTmp = RTBMini.Text
-            WinAPI.keybd_event(17, 0, 0, 0)
-            WinAPI.keybd_event(67, 0, 0, 0)
-            WinAPI.keybd_event(67, 0, 2, 0)
-            WinAPI.keybd_event(17, 0, 2, 0)
+            WinAPI.keybd_event(Keys.ControlKey, 0, 0, 0)
+            WinAPI.keybd_event(Keys.C, 0, 0, 0)
+            WinAPI.keybd_event(Keys.C, 0, 2, 0)
+            WinAPI.keybd_event(Keys.ControlKey, 0, 2, 0)
             Timer2.Enabled = True
             Threading.Thread.Sleep(300)
             Application.DoEvents()
@@ -296,7 +293,7 @@ Public Class FrmFloatingbar
                 End If
         End Select
     End Sub
-    Private Sub documentH(ByVal P As Integer, ByVal L As Integer)
+    Private Sub documenthighlighted(ByVal P As Integer, ByVal L As Integer)
         ' The limit is checked before the word is selected, so the word that crosses the limit is
         ' highlighted only after the dialog closes.
         showlimit(L)
@@ -349,10 +346,10 @@ Public Class FrmFloatingbar
       If ismouseover = 0 Then
         Application.DoEvents()
         g_strClipTmp = RTBMini.Text
-        WinAPI.keybd_event(17, 0, 0, 0)
-        WinAPI.keybd_event(67, 0, 0, 0)
-        WinAPI.keybd_event(67, 0, 2, 0)
-        WinAPI.keybd_event(17, 0, 2, 0)
+        WinAPI.keybd_event(Keys.ControlKey, 0, 0, 0)
+        WinAPI.keybd_event(Keys.C, 0, 0, 0)
+        WinAPI.keybd_event(Keys.C, 0, 2, 0)
+        WinAPI.keybd_event(Keys.ControlKey, 0, 2, 0)
         Timer2.Enabled = True
       End If
       ismouseover = 1
@@ -472,7 +469,7 @@ Public Class FrmFloatingbar
           ' second message box from stacking.
           If IsMsgShowing = False Then
             IsMsgShowing = True
-            msgb = MsgBox("No text selected!", MsgBoxStyle.OkOnly, "DallaRix")
+            MsgBox("No text selected!", MsgBoxStyle.OkOnly, "DallaRix")
             IsMsgShowing = False
             Exit Sub
           Else
@@ -492,7 +489,7 @@ Public Class FrmFloatingbar
           G.Voice.BeginSpeak(G.TextPre.InitReading(G.Document.getCurrentString()), G.Config.VoiceIndex, G.Config.VoiceRate, Nothing, "SAFT22kHz16BitMono")
           ' For online voices the voice pulls further chunks through this delegate. It is kept in
           ' a field for the life of the form.
-          G.Voice.VoiceDelegate = we
+          G.Voice.VoiceDelegate = requestNext
           G.Document.GetColor(RTBMini)
           G.TextPre.startpos = RTBMini.SelectionStart
 

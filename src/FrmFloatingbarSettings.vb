@@ -44,7 +44,7 @@ Public Class FrmFloatingbarSettings
         G.AddNetVoiceCombo(Me.CMBNetVoice, Me.CMBLang.Text)
     End Sub
 
-    Private Sub meClose()
+    Private Sub SaveSettings()
         ' All three indexes are saved in both modes; an empty combo stores -1.
         G.Config.LocalVoiceIndex = Me.CmbReader.SelectedIndex
         G.Config.NetVoiceLangIndex = Me.CMBLang.SelectedIndex
@@ -64,7 +64,7 @@ Public Class FrmFloatingbarSettings
 
     End Sub
     Private Sub GTrackBar3_ValueChanged(sender As Object, e As EventArgs) Handles GTrackBar3.ValueChanged
-        ' Speed is saved as the slider moves, not in meClose, so it is kept however the window
+        ' Speed is saved as the slider moves, not in SaveSettings, so it is kept however the window
         ' closes.
         G.Config.VoiceRate = Me.GTrackBar3.Value
         Label57.Text = Me.GTrackBar3.Value
@@ -72,17 +72,17 @@ Public Class FrmFloatingbarSettings
 
 
     Private Sub piccancel_Click(sender As Object, e As EventArgs) Handles piccancel.Click
-        ' Closes without meClose, so voice choices are not saved.
+        ' Closes without SaveSettings, so voice choices are not saved.
         Me.Close()
     End Sub
 
     Private Sub picok_Click(sender As Object, e As EventArgs) Handles picok.Click
-        meClose()
+        SaveSettings()
         Me.Close()
     End Sub
 
     Private Sub closebtn_Click(sender As Object, e As EventArgs) Handles closebtn.Click
-        meClose()
+        SaveSettings()
         Me.Close()
     End Sub
 

@@ -9,9 +9,7 @@ Public Class FrmLogin
     Private Sub frmlogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The Or keeps the existing class style bits and adds one flag; class styles are shared by
         ' every window of the same class, not only this form.
-        Dim pm As Integer = WinAPI.GetClassLong(Me.Handle, -26) Or &H20000
-
-        WinAPI.SetClassLong(Me.Handle, -26, pm)
+        WinAPI.SetClassLong(Me.Handle, WinAPI.GCL_STYLE, WinAPI.GetClassLong(Me.Handle, WinAPI.GCL_STYLE) Or WinAPI.CS_DROPSHADOW)
 
         closebtn.SetImage(G.Path.AppPath("res\login\close_on.png"), G.Path.AppPath("res\login\close_up.png"), G.Path.AppPath("res\login\close_down.png"))
 
@@ -56,7 +54,7 @@ Public Class FrmLogin
     End Sub
 
     Public Sub AuthFailed()
-        MsgBox("Authorization failed.", MsgBoxStyle.OkOnly + MsgBoxStyle.OkOnly, "DallaRix")
+        MsgBox("Authorization failed.", MsgBoxStyle.OkOnly, "DallaRix")
 
     End Sub
 

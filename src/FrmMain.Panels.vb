@@ -104,7 +104,7 @@ Partial Public Class FrmMain
         gtbarSpeed.Value = g.Config.VoiceRate
     End Sub
 
-    Private Sub showlimitreadfrom()
+    Private Sub showlimitreadform()
         ' The check stops a second modal dialog. After the dialog closes, the voice button and
         ' combo are reloaded from Config.
         If FrmReadLimited.Visible = False Then
@@ -115,7 +115,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub fromCloudcopyToPath()
+    Private Sub uploadFailed()
         ' The status timer is disposed so polling stops before the failure toast shows for 3000
         ' ms. An upload that fails before polling comes here too, and the first one finds no timer.
         getartstatusTimer?.Dispose()
@@ -124,7 +124,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub fromUrlDownloadToPath()
+    Private Sub uploadReady()
         getartstatusTimer.Dispose()
         ' The cloud list is refreshed before the upload panel is shown, so the panel appears over
         ' current data.

@@ -15,7 +15,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Built once and given to G.Voice only when a net voice starts reading.
     ''' </summary>
-    Dim waf As New ClsVoice.VoiceRequestNext(AddressOf SpeakNextStr)
+    Dim requestNext As New ClsVoice.VoiceRequestNext(AddressOf SpeakNextStr)
     Dim IsMsgShowing As Boolean = False
 
     ''' <summary>
@@ -156,10 +156,10 @@ Partial Public Class FrmMain
                 End If
 
 
-                ' Only net voices get the waf delegate, and only after BeginSpeak has been called.
+                ' Only net voices get the requestNext delegate, and only after BeginSpeak has been called.
                 If G.Config.IsNetVoice = 0 Then
                 Else
-                    G.Voice.VoiceDelegate = waf
+                    G.Voice.VoiceDelegate = requestNext
                 End If
 
                 ' startpos is read after BeginSpeak, from the same SelectionStart passed to
@@ -340,7 +340,7 @@ Partial Public Class FrmMain
     End Sub
 
     '本段高亮后执行的回调函数
-    Private Sub documentH(ByVal P As Integer, ByVal L As Integer)
+    Private Sub documenthighlighted(ByVal P As Integer, ByVal L As Integer)
         showlimit(L)
         If G.g_nowreadchr > 20 Then
             If G.shownoticeflag = False Then
@@ -456,7 +456,7 @@ Partial Public Class FrmMain
         Select Case NowPanel
             Case 1
                 G.Document.ReturnColor(G.DocsCtrl.rchtext)
-                ' During reading SelectionStart holds the span set by documentH, so the previous
+                ' During reading SelectionStart holds the span set by documenthighlighted, so the previous
                 ' chunk is found from the word being read. Unlike Next, speech is ended before
                 ' this lookup.
                 prevstr = G.Document.getPrevStr(G.DocsCtrl.rchtext.SelectionStart)

@@ -89,7 +89,7 @@ Partial Public Class FrmMainSettings
 
         ' CBool of the string "1" gives True. This flag drives the Enabled bindings of hotkey rows
         ' 4 to 6 in BindingControls.
-        G.Config.MoreHotKeyEnable = CBool(G.Config.LoadXML(G.Path.ConfigPath("\settings.xml"), "ReadSet", "HotKeyEnable", CStr(1)))
+        G.Config.MoreHotKeyEnable = CBool(G.Config.LoadXML(G.Path.ConfigPath("\settings.xml"), "ReadSet", "HotKeyEnable", "1"))
         picte.Visible = False
         PicSc.Visible = False
         slblFontName.Text = G.Config.FontName
@@ -134,14 +134,14 @@ Partial Public Class FrmMainSettings
         ' rate shown is the value at index 8 of each table: 80 kbit in table 0 and 128 kbit in
         ' table 1.
         If FormatCB.SelectedIndex >= 24 Then
-            FormatCBtemp = 1
+            bitrateTable = 1
             Label52.Text = "Current nominal bitrate 128 kbit"
         Else
 
-            FormatCBtemp = 0
+            bitrateTable = 0
             Label52.Text = "Current nominal bitrate 80 kbit"
         End If
-        ' FormatCBtemp and Label52 are updated even while loading, so that getbitrate uses the
+        ' bitrateTable and Label52 are updated even while loading, so that getbitrate uses the
         ' right table later. Only the bitrate label refresh is skipped.
         If meloading = True Then Exit Sub
         LblBitrate.Text = CStr(getbitrate(Slider1.Value)) & " kbit"
@@ -170,7 +170,7 @@ Partial Public Class FrmMainSettings
     ''' Only direct children of Panel4 are searched, and names compare without regard to case.
     ''' Hotkey controls must therefore sit directly on that panel.
     ''' </summary>
-    Private Function GetControlInHotkey(ByRef cConName As String) As Object
+    Private Function GetControlInHotkey(ByRef controlName As String) As Object
         On Error Resume Next
         Dim CtlReturn As Control = Nothing
         Dim Enumerator As IEnumerator
@@ -179,7 +179,7 @@ Partial Public Class FrmMainSettings
         Do While Enumerator.MoveNext
 
             CtlReturn = CType(Enumerator.Current, Control)
-            If UCase(CtlReturn.Name) = UCase(cConName) Then GetControlInHotkey = CtlReturn : Exit Do
+            If UCase(CtlReturn.Name) = UCase(controlName) Then GetControlInHotkey = CtlReturn : Exit Do
 
         Loop
         If TypeOf Enumerator Is IDisposable Then
@@ -315,12 +315,12 @@ Partial Public Class FrmMainSettings
         Panel7.Visible = True
     End Sub
     ''' <summary>
-    ''' There are two tables of 14 steps each, for slider index 0 to 13. FormatCBtemp picks the
+    ''' There are two tables of 14 steps each, for slider index 0 to 13. bitrateTable picks the
     ''' table. Any other index falls through every Case and returns 0, which would display as "0
     ''' kbit".
     ''' </summary>
     Private Function getbitrate(Index As Integer) As Integer
-        If FormatCBtemp = 0 Then
+        If bitrateTable = 0 Then
 
             Select Case Index
                 Case 0 : getbitrate = 8
@@ -372,20 +372,20 @@ Partial Public Class FrmMainSettings
     End Sub
 
     Private Sub piccancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles piccancel.Click
-        ' Cancel skips meClose. Handlers such as Slider1_ValueChanged and GTrackBar3_ValueChanged
+        ' Cancel skips SaveSettings. Handlers such as Slider1_ValueChanged and GTrackBar3_ValueChanged
         ' have already written their values to G.Config by this point.
         Me.Close()
 
     End Sub
 
     Private Sub picok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picok.Click
-        ' OK and the close button both run meClose before closing; only Cancel leaves it out.
-        meClose()
+        ' OK and the close button both run SaveSettings before closing; only Cancel leaves it out.
+        SaveSettings()
         Me.Close()
 
     End Sub
     Private Sub closebtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles closebtn.Click
-        meClose()
+        SaveSettings()
         Me.Close()
     End Sub
     Private Sub Panel9_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel9.MouseDown
@@ -433,7 +433,7 @@ Partial Public Class FrmMainSettings
         G.Config.picHighlight = SetUserColor(picHighlight)
         Me.RTB_preview.SelectionBackColor = picHighlight.BackColor
     End Sub
-    Private Function SetUserColor(ctlPicture As System.Windows.Forms.Panel) As System.Drawing.Color
+    Private Function SetUserColor(colorPanel As System.Windows.Forms.Panel) As System.Drawing.Color
         On Error Resume Next
         Dim dlgColors As New System.Windows.Forms.ColorDialog
         Dim result As System.Windows.Forms.DialogResult
@@ -445,10 +445,10 @@ Partial Public Class FrmMainSettings
         ' if color was selected, use it to set the background color
         ' of the control that called this subroutine
         If result = System.Windows.Forms.DialogResult.OK Then
-            ctlPicture.BackColor = dlgColors.Color
+            colorPanel.BackColor = dlgColors.Color
         End If
         ' return the selected color
-        Return ctlPicture.BackColor
+        Return colorPanel.BackColor
     End Function
     ''' <summary>
     ''' Each DataBindings.Add throws if the same control property is already bound, so this must run

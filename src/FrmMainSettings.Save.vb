@@ -1,6 +1,5 @@
 Imports System.IO
 Imports gTrackBar
-Imports NReader
 Partial Public Class FrmMainSettings
     Inherits System.Windows.Forms.Form
 
@@ -13,7 +12,7 @@ Partial Public Class FrmMainSettings
     ''' Saves every setting from the window and applies the voice, speed, colours and font to the
     ''' main window.
     ''' </summary>
-    Private Sub meClose()
+    Private Sub SaveSettings()
 
         ' With Resume Next a failing step is skipped and the rest still run. A non-numeric font
         ' size, for example, leaves the old font in place while the colours and speed are still
@@ -94,7 +93,7 @@ Partial Public Class FrmMainSettings
         G.Config.VoiceRate = Me.GTrackBar3.Value
         G.frm_Main.SetColor()
     End Sub
-    Private FormatCBtemp As Integer = 0
+    Private bitrateTable As Integer = 0
     ''' <summary>
     ''' Refills the voice list for the newly chosen language.
     ''' </summary>
@@ -103,7 +102,7 @@ Partial Public Class FrmMainSettings
     End Sub
 
     ''' <summary>
-    ''' Keeps this window consistent with meClose: index 0 shows only the local reader list.
+    ''' Keeps this window consistent with SaveSettings: index 0 shows only the local reader list.
     ''' </summary>
     Private Sub comselect_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comselect.SelectedIndexChanged
         If comselect.SelectedIndex = 0 Then

@@ -31,14 +31,12 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Dim i As Integer
         Dim ext As String
 
         ' The text counts as changed only if it differs from old_filetext. Equal text closes
         ' without asking.
         If G.DocsCtrl.old_filetext <> G.DocsCtrl.rchtext.Text Then
-            i = MsgBox("Do you want to save the file?", MsgBoxStyle.YesNoCancel, "DallaRix")
-            Select Case i
+            Select Case MsgBox("Do you want to save the file?", MsgBoxStyle.YesNoCancel, "DallaRix")
                 Case MsgBoxResult.Cancel
                     ' Cancel leaves the window open and the application running.
                     Exit Sub
@@ -91,7 +89,7 @@ Partial Public Class FrmMain
 
         RemoveHandler G.Voice.VoicePreparing, AddressOf documentPrepare
 
-        RemoveHandler G.TextPre.pe_highlight, AddressOf documentH
+        RemoveHandler G.TextPre.pe_highlight, AddressOf documenthighlighted
 
         RemoveHandler G.Voice.VoiceHighLight, AddressOf documenthighlight
 
@@ -175,7 +173,7 @@ Partial Public Class FrmMain
     Private Sub FrmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         AddHandler G.Voice.VoiceStart, AddressOf documentStart
         AddHandler G.Voice.VoicePreparing, AddressOf documentPrepare
-        AddHandler G.TextPre.pe_highlight, AddressOf documentH
+        AddHandler G.TextPre.pe_highlight, AddressOf documenthighlighted
         AddHandler G.Voice.VoiceHighLight, AddressOf documenthighlight
         AddHandler G.Voice.VoiceEnd, AddressOf documentvoiceend
         AddHandler G.CloudCtrl.DownLoadText, AddressOf downloadText
@@ -304,7 +302,7 @@ Partial Public Class FrmMain
         Dim t As New Threading.Thread(Sub()
                                 Dim rst As ClsAPIV2.FilesHandleStc = G.APIV2.Files_UploadAndHandle(strAddress, strTitle & IO.Path.GetExtension(strAddress))
                                 If rst.articleid Is Nothing Then
-                                    G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
+                                    G.Invoke.InvokeInMainThread(AddressOf uploadFailed)
                                 Else
                                     getartstatusTimer = New Threading.Timer(AddressOf getartstatus, rst.articleid, 500, Threading.Timeout.Infinite)
                                 End If
@@ -316,9 +314,9 @@ Partial Public Class FrmMain
     Private Sub getartstatus(ByVal artid As Object)
         Dim st As ClsAPIV2.ArtStatusStc = G.APIV2.User_GetArtStatus(artid)
         If st.rst Is Nothing Then
-            G.Invoke.InvokeInMainThread(AddressOf fromCloudcopyToPath)
+            G.Invoke.InvokeInMainThread(AddressOf uploadFailed)
         ElseIf st.status = "ready" Then
-            G.Invoke.InvokeInMainThread(AddressOf fromUrlDownloadToPath)
+            G.Invoke.InvokeInMainThread(AddressOf uploadReady)
         Else
             ' Asked again a second after each reply, so a slow reply does not stack up calls that
             ' would each finish the upload.
@@ -340,12 +338,12 @@ Partial Public Class FrmMain
     ''' Listens as the floating bar does; notifications from worker threads are handed to the main
     ''' thread first.
     ''' </summary>
-    Private Sub Notification(ByVal NotifacationName As String, ByVal UserInfo As Object, ByVal SenderInfo As Object)
+    Private Sub Notification(ByVal NotificationName As String, ByVal UserInfo As Object, ByVal SenderInfo As Object)
         If InvokeRequired Then
-            BeginInvoke(New ClsNotification.NotificationEventHandler(AddressOf Notification), NotifacationName, UserInfo, SenderInfo)
+            BeginInvoke(New ClsNotification.NotificationEventHandler(AddressOf Notification), NotificationName, UserInfo, SenderInfo)
             Exit Sub
         End If
-        Select Case NotifacationName
+        Select Case NotificationName
             Case "NC_HotKey"
                 Select Case CType(SenderInfo, String)
                     Case "HK_Type_PlayAndStop"
@@ -375,7 +373,7 @@ Partial Public Class FrmMain
             Case "NC_APIV2RST"
                 If CType(SenderInfo, String) = "ERROR_NOENOUGHQUOTA" Then
                     btnStop_Click(Nothing, Nothing)
-                    showlimitreadfrom()
+                    showlimitreadform()
                 End If
             Case "NC_LoginStatus"
                 Select Case CType(SenderInfo, String)

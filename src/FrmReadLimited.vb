@@ -6,9 +6,8 @@ Public Class FrmReadLimited
     End Sub
 
     Private Sub frmlimit_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Index -26 is GCL_STYLE and &H20000 is CS_DROPSHADOW; this changes the window class, so
-        ' every window of that class gets the shadow.
-        WinAPI.SetClassLong(Me.Handle, -26, WinAPI.GetClassLong(Me.Handle, -26) Or &H20000)
+        ' This changes the window class, so every window of that class gets the shadow.
+        WinAPI.SetClassLong(Me.Handle, WinAPI.GCL_STYLE, WinAPI.GetClassLong(Me.Handle, WinAPI.GCL_STYLE) Or WinAPI.CS_DROPSHADOW)
 
         Me.closebtn.SetImage(G.Path.AppPath("res\settings\close_on.png"), G.Path.AppPath("res\settings\close_up.png"), G.Path.AppPath("res\settings\close_down.png"), Nothing, Nothing, Nothing)
         Me.Btnlocalvoice.SetImage(G.Path.AppPath("res\limit\continue_on.png"), G.Path.AppPath("res\limit\continue_down.png"), G.Path.AppPath("res\limit\continue_down.png"), Nothing, Nothing, Nothing)
@@ -49,8 +48,7 @@ Public Class FrmReadLimited
     Private Sub FrmReadLimited_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         ' Reads the live button state, so a left press held together with another button does not
         ' drag.
-        Dim MButtons As System.Windows.Forms.MouseButtons = System.Windows.Forms.Control.MouseButtons
-        If MButtons = Windows.Forms.MouseButtons.Left Then
+        If System.Windows.Forms.Control.MouseButtons = Windows.Forms.MouseButtons.Left Then
 
             ' The form has no border, so dragging is done here.
             WinAPI.DragForm(Me)

@@ -3,7 +3,7 @@ Public Class FrmSignup
     Private Sub frmsignup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' OR keeps the class style bits already set and adds this one. The change applies to the
         ' window class, not only this window.
-        WinAPI.SetClassLong(Me.Handle, -26, WinAPI.GetClassLong(Me.Handle, -26) Or &H20000)
+        WinAPI.SetClassLong(Me.Handle, WinAPI.GCL_STYLE, WinAPI.GetClassLong(Me.Handle, WinAPI.GCL_STYLE) Or WinAPI.CS_DROPSHADOW)
         CloseBtn.SetImage(G.Path.AppPath("res\login\close_on.png"), G.Path.AppPath("res\login\close_up.png"), G.Path.AppPath("res\login\close_down.png"), Nothing, Nothing, Nothing)
         SignBtn.SetImage(G.Path.AppPath("res\login\sign_on.png"), G.Path.AppPath("res\login\sign_up.png"), G.Path.AppPath("res\login\sign_down.png"), G.Path.AppPath("res\login\sign_dis.png"), Nothing, Nothing)
         Facebookbtn.SetImage(G.Path.AppPath("res\login\signupfb_on.png"), G.Path.AppPath("res\login\signupfb_up.png"), G.Path.AppPath("res\login\signupfb_down.png"), Nothing, Nothing, Nothing)

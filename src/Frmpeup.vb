@@ -1,9 +1,8 @@
 Public Class frmpeup
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
-        Dim upgradetongji As New G.upgradetongji(AddressOf G.tj)
         ' BeginInvoke runs G.tj on a thread-pool thread, so the order page opens without waiting
         ' for it.
-        upgradetongji.BeginInvoke(Nothing, Nothing)
+        Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
         ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 

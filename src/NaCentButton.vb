@@ -5,9 +5,6 @@ Public Class NaCentButton
     ''' </summary>
     Private Property PositiveImageGroup As ImageGroup = New ImageGroup
     Private Property NegativeImageGroup As ImageGroup = New ImageGroup
-    ''' <summary>
-    ''' Starts at 0, so the positive group is shown until Direction changes.
-    ''' </summary>
     Private Property _direction As Integer = 0
 
     ''' <summary>

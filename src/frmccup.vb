@@ -1,10 +1,9 @@
 Public Class frmccup
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
-        Dim t As New G.upgradetongji(AddressOf G.tj)
         ' BeginInvoke runs the delegate on a pool thread, so the order page opens without waiting
         ' for it to finish.
-        t.BeginInvoke(Nothing, Nothing)
+        Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
         G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
     End Sub
 
