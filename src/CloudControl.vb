@@ -142,18 +142,18 @@ Public Class CloudControl
     ''' The four toolbar buttons are always enabled or disabled together. They are enabled only
     ''' after a successful load.
     ''' </summary>
-    Private Sub showButtons(ByVal nIsShow As Boolean)
-        btnRemove.Enabled = nIsShow
-        btnDownload.Enabled = nIsShow
-        btnShare.Enabled = nIsShow
-        btnDuee.Enabled = nIsShow
+    Private Sub enableButtons(ByVal enable As Boolean)
+        btnRemove.Enabled = enable
+        btnDownload.Enabled = enable
+        btnShare.Enabled = enable
+        btnDuee.Enabled = enable
     End Sub
 
     Private Sub DocList1_EmptyDocument() Handles DocList1.EmptyDocument
         ReadingState = False
         panel.Visible = False
         g_address = ""
-        showButtons(False)
+        enableButtons(False)
         ' Reading_State is raised only while this control is hosted in the main panel.
         If (G.frm_Main.plMain.Controls.Contains(G.CloudCtrl)) Then
             RaiseEvent Reading_State(ReadingState)
@@ -175,7 +175,7 @@ Public Class CloudControl
         ReadingState = False
         panel.Visible = False
         g_address = ""
-        showButtons(False)
+        enableButtons(False)
         If (G.frm_Main.plMain.Controls.Contains(G.CloudCtrl)) Then
             RaiseEvent Reading_State(ReadingState)
         End If
@@ -186,7 +186,7 @@ Public Class CloudControl
         ' Cleared as in the other empty views, so the next successful read opens the document
         ' again and sets ReadingState.
         g_address = ""
-        showButtons(False)
+        enableButtons(False)
         If (G.frm_Main.plMain.Controls.Contains(G.CloudCtrl)) Then
             RaiseEvent Reading_State(ReadingState)
         End If
@@ -226,8 +226,7 @@ Public Class CloudControl
                                                                 End If
 
                                                                 IO.File.Copy(G.Path.TempPath("clouddown.txt"), G.Path.TempPath("cloudtemp.txt"), True)
-                                                                Dim strRead As String = System.IO.File.ReadAllText(G.Path.TempPath("cloudtemp.txt"), System.Text.Encoding.UTF8)
-                                                                Me.panel.Text = strRead
+                                                                Me.panel.Text = System.IO.File.ReadAllText(G.Path.TempPath("cloudtemp.txt"), System.Text.Encoding.UTF8)
                                                                 ' The net size is unchanged. Stepping through Size+1
                                                                 ' forces a new font object, so the style from
                                                                 ' GetFontStyle is applied to the freshly loaded
@@ -243,7 +242,7 @@ Public Class CloudControl
                                                                 ' document as the current one.
                                                                 g_address = address
                                                                 ReadingState = True
-                                                                showButtons(True)
+                                                                enableButtons(True)
 
                                                                 If (G.frm_Main.plMain.Controls.Contains(G.CloudCtrl)) Then
                                                                     RaiseEvent Reading_State(ReadingState)

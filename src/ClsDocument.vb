@@ -40,7 +40,7 @@ Public Class ClsDocument
     ''' length of 15. An error, such as a position beyond the text, skips that step instead of
     ''' throwing.
     ''' </summary>
-    Public Sub GetColor(ByVal rch As RichTextBox)
+    Public Sub SetHighlight(ByVal rch As RichTextBox)
         On Error Resume Next
         rch.SelectionStart = m_StartPos
         rch.SelectionLength = m_EndPos - m_StartPos + 1

@@ -123,8 +123,6 @@ Public Class ClsTextPrepare
     Public Sub GetReplaceStr(ByVal txtStr As String)
         On Error Resume Next
         Dim i As Integer
-        Dim NewText As String
-        NewText = txtStr
         SourceStrArray = SplitSenStr(txtStr)
         For i = LBound(SourceStrArray) To UBound(SourceStrArray)
             ReDim Preserve ReplacedStrArray(i)
@@ -314,15 +312,15 @@ Public Class ClsTextPrepare
                 End Select
                 ' If every character from senStart up to here is a separator, the sentence would
                 ' hold only separators, so the scan continues.
-                Dim onlyError As Boolean = True
+                Dim onlySeparators As Boolean = True
                 For i2 = senStart To i
                     If Not IsInStrArray(text.Substring(i2, 1), senSeps) Then
-                        onlyError = False
+                        onlySeparators = False
                         Exit For
                     End If
                 Next
 
-                If onlyError Then
+                If onlySeparators Then
                     Continue For
                 End If
                 '是符结束符
@@ -433,7 +431,6 @@ Public Class ClsTextPrepare
 
         Dim currentpos As Integer
         Dim tempText As String
-        Dim getWord As String
         InitReading = ""
 
         Call GetPosInText(RtText, WordReplace, pos)
@@ -443,8 +440,6 @@ Public Class ClsTextPrepare
         If pos IsNot Nothing Then
             ReDim PosD(UBound(pos))
             For i = 0 To UBound(pos)
-                getWord = Replace(RtText, pos(i).AbbWord.SourceWord,
-                pos(i).AbbWord.ReplaceWord, pos(i).Position, 1, vbBinaryCompare)
                 ' Positions are 1-based, as Mid and InStr expect. This works only because
                 ' GetPosInText returns matches sorted by ascending Position.
                 tempText = tempText & Mid(RtText, currentpos, pos(i).Position - currentpos) & pos(i).AbbWord.ReplaceWord
@@ -485,7 +480,6 @@ Public Class ClsTextPrepare
         Dim i As Integer
         Dim j As Integer
         Dim pos As Integer
-        Dim pp() As Long
         Dim number As Integer
 
         Try
@@ -493,7 +487,6 @@ Public Class ClsTextPrepare
 
             posList = Nothing
             GC.Collect()
-            pp = Nothing
 
 
             number = 0

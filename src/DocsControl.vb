@@ -329,31 +329,31 @@ Public Class DocsControl
     ''' </summary>
     Public Sub BtnOpen_Click(ByVal sender As System.Object, _
                              ByVal e As System.EventArgs) Handles BtnOpen.Click
-        Dim strtitle As String = ""
+        Dim docType As String = ""
         openfile(rchtext)
         If openerror = True Then
         Else
-            Dim opentxt As String
+            Dim openedPath As String
             Dim extension As String
 
-            opentxt = m_Currentfile
-            extension = LCase(IO.Path.GetExtension(opentxt))
+            openedPath = m_Currentfile
+            extension = LCase(IO.Path.GetExtension(openedPath))
             ' Maps the extension to the list's type name. .docx is listed as "doc", and an
             ' extension not named here leaves the type empty.
             If extension = ".pdf" Then
-                strtitle = "pdf"
+                docType = "pdf"
             ElseIf extension = ".doc" Then
-                strtitle = "doc"
+                docType = "doc"
             ElseIf extension = ".rtf" Then
-                strtitle = "rtf"
+                docType = "rtf"
             ElseIf extension = ".txt" Then
-                strtitle = "txt"
+                docType = "txt"
             ElseIf extension = ".docx" Then
-                strtitle = "doc"
+                docType = "doc"
             End If
 
             If openerror = False Then
-                MyDocL.AddDoc(strtitle, IO.Path.GetFileNameWithoutExtension(opentxt), opentxt)
+                MyDocL.AddDoc(docType, IO.Path.GetFileNameWithoutExtension(openedPath), openedPath)
             End If
         End If
     End Sub
@@ -852,7 +852,6 @@ Public Class DocsControl
             Dim xmlnode As Xml.XmlElement
             xmlfile = G.Path.ConfigPath("\Localfiles.xml")
             Dim xmldoc As Xml.XmlDocument = New Xml.XmlDocument
-            xmldoc = New Xml.XmlDocument
             ' With no resolver, loading the list never fetches external DTDs or entities.
             xmldoc.XmlResolver = Nothing
             ' A missing or unreadable list file throws here. The catch leaves objDocInfo as

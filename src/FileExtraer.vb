@@ -13,11 +13,10 @@ Public Class FileExtraer
     ''' whatever the source file is called. CreateDirectory does nothing if the folder exists.
     ''' </summary>
     Private Shared Function GetASCIITempFilePath(ByVal extName As String) As String
-        Dim t As String
-        t = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-        Directory.CreateDirectory(t & "\DallaRixs")
-        Dim name As String = System.IO.Path.GetRandomFileName()
-        Return t & "\DallaRixs\" & name & extName
+        Dim dataDir As String
+        dataDir = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+        Directory.CreateDirectory(dataDir & "\DallaRixs")
+        Return dataDir & "\DallaRixs\" & System.IO.Path.GetRandomFileName() & extName
     End Function
     Public Shared Function PDFExtraer(ByVal pdfFullName As String) As String
         Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
@@ -78,36 +77,36 @@ Public Class FileExtraer
         Dim errRead As Threading.Tasks.Task(Of String) = process.StandardError.ReadToEndAsync()
 
         Dim bytesRead As Integer ' number of bytes read in current loop pass
-        Dim mybuffer() As Byte = Nothing ' total number of bytes read from cmdline app
+        Dim outputBytes() As Byte = Nothing ' all bytes read from the converter
         Dim strErr As String
-        Dim mybuff() As Byte ' temporary buffer
-        ReDim mybuff(1023)
+        Dim chunk() As Byte ' temporary buffer
+        ReDim chunk(1023)
         Dim st As String = ""
 
         Dim exiting As Boolean = False
         Do Until exiting
             ' Read returns 0 only when the converter closes its output, so the loop runs until
             ' then.
-            bytesRead = process.StandardOutput.BaseStream.Read(mybuff, 0, mybuff.Length)
+            bytesRead = process.StandardOutput.BaseStream.Read(chunk, 0, chunk.Length)
 
             ' store number of bytes read so far
             If bytesRead > 0 Then
 
                 ' make buffer of new length, and add this data
-                ReDim Preserve mybuff(bytesRead - 1)
+                ReDim Preserve chunk(bytesRead - 1)
                 ' Where the new chunk goes. After chunks of 1024 and 300 bytes, the buffer
                 ' holds 1324 bytes and the second chunk starts at index 1024.
                 Dim nextIndex As Integer = 0
-                If mybuffer Is Nothing Then
-                    ReDim mybuffer(bytesRead - 1)
+                If outputBytes Is Nothing Then
+                    ReDim outputBytes(bytesRead - 1)
                 Else
-                    nextIndex = mybuffer.Length
-                    ReDim Preserve mybuffer(mybuffer.Length - 1 + bytesRead)
+                    nextIndex = outputBytes.Length
+                    ReDim Preserve outputBytes(outputBytes.Length - 1 + bytesRead)
                 End If
-                mybuff.CopyTo(mybuffer, nextIndex)
+                chunk.CopyTo(outputBytes, nextIndex)
 
                 ' reset temporary buffer
-                ReDim mybuff(1023)
+                ReDim chunk(1023)
             Else
                 exiting = True
             End If
@@ -115,7 +114,7 @@ Public Class FileExtraer
 
         strErr = errRead.Result
 
-        If mybuffer Is Nothing Then
+        If outputBytes Is Nothing Then
             ' failure!
             process.Close()
             System.IO.File.Delete(tmpFile)
@@ -123,7 +122,7 @@ Public Class FileExtraer
         Else
             ' Decoding everything at once keeps UTF-8 characters that span two 1024-byte
             ' chunks intact.
-            st &= System.Text.UTF8Encoding.UTF8.GetString(mybuffer)
+            st &= System.Text.UTF8Encoding.UTF8.GetString(outputBytes)
         End If
 
         process.Close()

@@ -315,7 +315,7 @@ Public Class FrmFloatingbar
         End If
         If isManualStop Then
             ' The colouring is restored before stopping. On the natural-end path it is restored
-            ' before GetColor marks the next chunk.
+            ' before SetHighlight marks the next chunk.
             G.Document.ReturnColor(RTBMini)
             ChangeState("stop")
             Exit Sub
@@ -332,7 +332,7 @@ Public Class FrmFloatingbar
     ' startpos is set from the document's new start so later highlight offsets map to the right
     ' place in RTBMini.
     G.TextPre.startpos = G.Document.m_StartPos
-    G.Document.GetColor(RTBMini)
+    G.Document.SetHighlight(RTBMini)
 
     ChangeState("play")
   End Sub
@@ -490,7 +490,7 @@ Public Class FrmFloatingbar
           ' For online voices the voice pulls further chunks through this delegate. It is kept in
           ' a field for the life of the form.
           G.Voice.VoiceDelegate = requestNext
-          G.Document.GetColor(RTBMini)
+          G.Document.SetHighlight(RTBMini)
           G.TextPre.startpos = RTBMini.SelectionStart
 
         End If

@@ -166,13 +166,13 @@ Partial Public Class FrmMain
                 ' setStartpos above.
                 Select Case NowPanel
                     Case 1
-                        G.Document.GetColor(G.DocsCtrl.rchtext)
+                        G.Document.SetHighlight(G.DocsCtrl.rchtext)
                         G.TextPre.startpos = G.DocsCtrl.rchtext.SelectionStart
                     Case 2
-                        G.Document.GetColor(G.EBookCtrl.RichTextBox1)
+                        G.Document.SetHighlight(G.EBookCtrl.RichTextBox1)
                         G.TextPre.startpos = G.EBookCtrl.RichTextBox1.SelectionStart
                     Case 3
-                        G.Document.GetColor(G.CloudCtrl.panel)
+                        G.Document.SetHighlight(G.CloudCtrl.panel)
                         G.TextPre.startpos = G.CloudCtrl.panel.SelectionStart
                     Case 4
                         G.TextPre.startpos = 0
@@ -239,12 +239,12 @@ Partial Public Class FrmMain
                 G.TextPre.startpos = G.Document.m_StartPos
                 Select Case NowPanel
                     Case 1
-                        G.Document.GetColor(G.DocsCtrl.rchtext)
+                        G.Document.SetHighlight(G.DocsCtrl.rchtext)
 
                     Case 2
-                        G.Document.GetColor(G.EBookCtrl.RichTextBox1)
+                        G.Document.SetHighlight(G.EBookCtrl.RichTextBox1)
                     Case 3
-                        G.Document.GetColor(G.CloudCtrl.panel)
+                        G.Document.SetHighlight(G.CloudCtrl.panel)
                 End Select
                 ChangeState("play")
             End If
@@ -429,11 +429,11 @@ Partial Public Class FrmMain
 
             Select Case NowPanel
                 Case 1
-                    G.Document.GetColor(G.DocsCtrl.rchtext)
+                    G.Document.SetHighlight(G.DocsCtrl.rchtext)
                 Case 2
-                    G.Document.GetColor(G.EBookCtrl.RichTextBox1)
+                    G.Document.SetHighlight(G.EBookCtrl.RichTextBox1)
                 Case 3
-                    G.Document.GetColor(G.CloudCtrl.panel)
+                    G.Document.SetHighlight(G.CloudCtrl.panel)
             End Select
         Else
             ChangeState("stop")
@@ -482,11 +482,11 @@ Partial Public Class FrmMain
 
             Select Case NowPanel
                 Case 1
-                    G.Document.GetColor(G.DocsCtrl.rchtext)
+                    G.Document.SetHighlight(G.DocsCtrl.rchtext)
                 Case 2
-                    G.Document.GetColor(G.EBookCtrl.RichTextBox1)
+                    G.Document.SetHighlight(G.EBookCtrl.RichTextBox1)
                 Case 3
-                    G.Document.GetColor(G.CloudCtrl.panel)
+                    G.Document.SetHighlight(G.CloudCtrl.panel)
             End Select
 
         Else
