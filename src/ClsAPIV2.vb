@@ -99,14 +99,14 @@ Public Class ClsAPIV2
                             If strresult = ERROR_INVALIDREQUESTTOKEN Then
                                 If Not requesttokenfailed Then
                                     requesttokenfailed = True
-                                    If Not ReflashRequestToken() Then Exit For
+                                    If Not RefreshRequestToken() Then Exit For
                                 Else
                                     Exit For
                                 End If
                             ElseIf strresult = ERROR_INVALIDUSERTOKEN Then
                                 If Not usertokenfailed Then
                                     usertokenfailed = True
-                                    If Not ReflashUserToken() Then Exit For
+                                    If Not RefreshUserToken() Then Exit For
                                 Else
                                     Exit For
                                 End If
@@ -164,7 +164,7 @@ Public Class ClsAPIV2
             lastLoginType = "na"
         End Sub
 
-        Public Function ReflashRequestToken() As Boolean
+        Public Function RefreshRequestToken() As Boolean
             Dim wc As New ClsWebClient() : wc.timeOutms = _defaulttimeout : wc.Encoding = Text.Encoding.UTF8
             Dim params As System.Collections.Specialized.NameValueCollection = ClsWebClient.MakeNameValueCollection("appid", _appid, "appsecret", _appsecret)
             Dim rstbytes() As Byte = Nothing
@@ -199,13 +199,13 @@ Public Class ClsAPIV2
         Public _lastusertokenstc As UserTokenStc
         Public _isfirstlogin As Boolean = True
 
-        Public Function ReflashUserToken() As Boolean
+        Public Function RefreshUserToken() As Boolean
             If Not _isfirstlogin Then
                 MsgBox("This account has been logged in another location. Please restart DallaRix.", MsgBoxStyle.OkOnly, "DallaRix")
                 EndApplication() : Return False
             End If
             Dim wc As New ClsWebClient() : wc.timeOutms = _defaulttimeout : wc.Encoding = Text.Encoding.UTF8
-            Dim requesttokenfiled As Boolean = False
+            Dim requesttokenfailed As Boolean = False
             If lastLoginType = "" Then
                 If _logincb Is Nothing Then
                     Return False
@@ -229,9 +229,9 @@ Public Class ClsAPIV2
                 If rstbytes IsNot Nothing Then
                     Dim rststr As String = Text.Encoding.UTF8.GetString(rstbytes)
                     If rststr = ERROR_INVALIDREQUESTTOKEN Then
-                        If Not requesttokenfiled Then
-                            requesttokenfiled = True
-                            If Not ReflashRequestToken() Then Return False
+                        If Not requesttokenfailed Then
+                            requesttokenfailed = True
+                            If Not RefreshRequestToken() Then Return False
                         Else
                             Return False
                         End If
@@ -371,14 +371,14 @@ Public Class ClsAPIV2
     Public Sub FillNaCloudLoginInfo(email As String, password As String)
         api_base.FillNaCloudLoginInfo(email, password)
     End Sub
-    Public Function ReflashUserToken() As Boolean
-        Return api_base.ReflashUserToken()
+    Public Function RefreshUserToken() As Boolean
+        Return api_base.RefreshUserToken()
     End Function
     Public Sub SetRecognkey(recognkey As String)
         api_base.RecognKey = recognkey
     End Sub
     Public Function User_Login() As UserLoginStc
-        If api_base.ReflashUserToken() Then
+        If api_base.RefreshUserToken() Then
             Dim result As UserLoginStc
             result.info = api_base._lastusertokenstc.info
             result.rst = api_base._lastusertokenstc.rst
@@ -434,15 +434,15 @@ Public Class ClsAPIV2
                 End If
                 Dim result As New UserInfoStc()
                 If rst.source = "na" Then
-                    Dim fbrstSTC As getuserinfo_userinfo_nainfoRstStc = Newtonsoft.Json.JsonConvert.DeserializeObject(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(rst.userinfo)), GetType(getuserinfo_userinfo_nainfoRstStc), jsintegerconfig)
-                    result.email = fbrstSTC.email
-                    result.name = fbrstSTC.name
+                    Dim nainfo As getuserinfo_userinfo_nainfoRstStc = Newtonsoft.Json.JsonConvert.DeserializeObject(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(rst.userinfo)), GetType(getuserinfo_userinfo_nainfoRstStc), jsintegerconfig)
+                    result.email = nainfo.email
+                    result.name = nainfo.name
                     result.picurl = URL_GUESTIMAGEADDR
                 Else
-                    Dim fbrstSTC As getuserinfo_userinfo_fbinfoRstStc = Newtonsoft.Json.JsonConvert.DeserializeObject(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(rst.userinfo)), GetType(getuserinfo_userinfo_fbinfoRstStc), jsintegerconfig)
-                    result.email = fbrstSTC.email
-                    result.name = fbrstSTC.name
-                    result.picurl = "https://graph.facebook.com/" & fbrstSTC.id & "/picture"
+                    Dim fbinfo As getuserinfo_userinfo_fbinfoRstStc = Newtonsoft.Json.JsonConvert.DeserializeObject(System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(rst.userinfo)), GetType(getuserinfo_userinfo_fbinfoRstStc), jsintegerconfig)
+                    result.email = fbinfo.email
+                    result.name = fbinfo.name
+                    result.picurl = "https://graph.facebook.com/" & fbinfo.id & "/picture"
                 End If
                 Return result
             Catch eee As Exception
@@ -501,8 +501,7 @@ Public Class ClsAPIV2
             Try
                 Dim jsintegerconfig As New Newtonsoft.Json.JsonSerializerSettings()
                 jsintegerconfig.MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore
-                Dim rst As CommonErrorStc = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
-                Return rst
+                Return Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
             Catch eee As Exception
                 Return Nothing
             End Try
@@ -518,8 +517,7 @@ Public Class ClsAPIV2
             Try
                 Dim jsintegerconfig As New Newtonsoft.Json.JsonSerializerSettings()
                 jsintegerconfig.MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore
-                Dim rst As CommonErrorStc = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
-                Return rst
+                Return Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
             Catch eee As Exception
                 Return Nothing
             End Try
@@ -535,8 +533,7 @@ Public Class ClsAPIV2
             Try
                 Dim jsintegerconfig As New Newtonsoft.Json.JsonSerializerSettings()
                 jsintegerconfig.MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore
-                Dim rst As CommonErrorStc = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
-                Return rst
+                Return Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
             Catch eee As Exception
                 Return Nothing
             End Try
@@ -553,8 +550,7 @@ Public Class ClsAPIV2
             Try
                 Dim jsintegerconfig As New Newtonsoft.Json.JsonSerializerSettings()
                 jsintegerconfig.MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore
-                Dim rst As CommonErrorStc = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
-                Return rst
+                Return Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(CommonErrorStc), jsintegerconfig)
             Catch eee As Exception
                 Return Nothing
             End Try
@@ -570,8 +566,7 @@ Public Class ClsAPIV2
             If fileshowname Is Nothing Then fileshowname = System.IO.Path.GetFileName(filepath)
             s3key = Guid.NewGuid().ToString & "_" & fileshowname
             putreq = putreq.WithFilePath(filepath).WithBucketName("docs-upload-bucket").WithKey(s3key)
-            Dim res As S3Response = s3client.PutObject(putreq)
-            res.Dispose()
+            s3client.PutObject(putreq).Dispose()
         Catch ex As Exception
             Notification.Post("NC_NetError", Nothing)
             Return Nothing
@@ -617,8 +612,8 @@ Public Class ClsAPIV2
             End Try
         End If
     End Function
-    Public Function TTS_TTS(text As String, speaderindex As String, rate As String) As Byte()
-        Dim params As System.Collections.Specialized.NameValueCollection = ClsWebClient.MakeNameValueCollection("t", text, "r", speaderindex, "s", rate)
+    Public Function TTS_TTS(text As String, speakerindex As String, rate As String) As Byte()
+        Dim params As System.Collections.Specialized.NameValueCollection = ClsWebClient.MakeNameValueCollection("t", text, "r", speakerindex, "s", rate)
         Dim rst As BaseAPI.ApiRst = api_base.Api("tts/index.php", params)
         Dim jsonstr As String
         If rst.type Is Nothing Then
@@ -656,9 +651,7 @@ Public Class ClsAPIV2
             Try
                 Dim jsintegerconfig As New Newtonsoft.Json.JsonSerializerSettings()
                 jsintegerconfig.MissingMemberHandling = Newtonsoft.Json.MissingMemberHandling.Ignore
-                Dim rst As EbookListStc = Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(EbookListStc), jsintegerconfig)
-
-                Return rst
+                Return Newtonsoft.Json.JsonConvert.DeserializeObject(jsonstr, GetType(EbookListStc), jsintegerconfig)
             Catch eee As Exception
                 Return Nothing
             End Try

@@ -112,7 +112,7 @@ Public Class ClsAudio
             While True
                 bytesRead = fs.Read(bytes, 0, bytes.Length)
                 If bytesRead > 0 Then
-                    RaiseEvent Mp3ConvertProgress(Fix(fs.Position), Fix(fs.Length))
+                    RaiseEvent Mp3ConvertProgress(fs.Position, fs.Length)
                     If bytesRead < bytes.Length Then
                         ' The last, shorter chunk: only its own frames are encoded.
                         ReDim Preserve bytes(bytesRead - 1)
@@ -204,7 +204,7 @@ Public Class ClsAudio
                 bytesRead = fs.Read(fdata, 0, fdata.Length)
 
                 If bytesRead > 0 Then
-                    RaiseEvent Mp3ConvertProgress(Fix(fs.Position), Fix(fs.Length))
+                    RaiseEvent Mp3ConvertProgress(fs.Position, fs.Length)
                     Dim dwRead As Integer = bytesRead / 2
                     If Is8bit Then
                         dwRead = bytesRead

@@ -77,16 +77,16 @@ Public Class ClsPath
     ''' </summary>
     Public Function TempPath(Optional RelativeFileName As String = Nothing) As String
         Dim strRE As String = ""
-        Dim getEnv As String = IO.Path.GetTempPath
-        If getEnv Is Nothing Then
-            Dim getRegvalue As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-            If getRegvalue Is Nothing Then
+        Dim tempDir As String = IO.Path.GetTempPath
+        If tempDir Is Nothing Then
+            Dim commonAppData As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
+            If commonAppData Is Nothing Then
                 strRE = Environment.GetEnvironmentVariable("TEMP")
             Else
-                strRE = getRegvalue
+                strRE = commonAppData
             End If
         Else
-            strRE = getEnv
+            strRE = tempDir
         End If
 
         If RelativeFileName Is Nothing Then
@@ -132,7 +132,7 @@ Public Class ClsPath
             If tmp Is Nothing Then
                 key.SetValue("", value)
             Else
-                If tmp.ToString = value Then
+                If tmp = value Then
                     'value  equal to path
                 Else
                     key.SetValue("", value)

@@ -44,7 +44,7 @@ Public Class FormAD
     Timer1.Stop()
   End Sub
 
-  Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnlater.Click
+  Private Sub Btnlater_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnlater.Click
     ' Resumes playback on the window named by g_FrmName; any other value only closes this form.
     Select Case g_FrmName
       Case "FrmMain"
@@ -61,7 +61,7 @@ Public Class FormAD
     Me.Close()
   End Sub
 
-  Private Sub picorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnorder.Click
+  Private Sub Btnorder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnorder.Click
     ' G.tj runs asynchronously, so opening the page and resuming playback do not wait for it.
     Call (New upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
 
@@ -83,7 +83,7 @@ Public Class FormAD
   End Sub
 
   ''' <summary>
-  ''' Same steps as picorder_Click; keep both handlers in step.
+  ''' Same steps as Btnorder_Click; keep both handlers in step.
   ''' </summary>
   Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
     Call (New upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)

@@ -6,14 +6,10 @@ Partial Public Class FrmMain
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
-            ' The container is only touched on an explicit Dispose, never from the finalizer path,
-            ' and it stays Nothing when the form holds no container-owned components.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            ' Base disposal runs in Finally so the form's window handle and child controls are
-            ' still released even if disposing the component container throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub

@@ -1,5 +1,5 @@
 Public Class frmpeup
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
+    Private Sub BtnUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
         ' BeginInvoke runs G.tj on a thread-pool thread, so the order page opens without waiting
         ' for it.
         Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
@@ -16,7 +16,7 @@ Public Class frmpeup
         End If
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
+    Private Sub BtnVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
         ShellExecute(Me.Handle.ToInt32, "Open", "http://www.tts-vendor.example/howto.php?referp=pcbar&index=4", Nothing, Nothing, 1)
     End Sub
 

@@ -86,38 +86,38 @@ Module G
     Public Const LS_LogoutSuccess = "LS_LogoutSuccess"
 
     '-----------------------  FOR URL------------------------------
-    Public Const URL_PRIX = "http://www.ttsvendor.example/"
+    Public Const URL_PREFIX = "http://www.ttsvendor.example/"
 
-    Public Const URL_OpenCloudDocOnWebBase = URL_PRIX + "index.php"
-    Public Const URL_ShareOnWebBase = URL_PRIX + "nr_share.php"
+    Public Const URL_OpenCloudDocOnWebBase = URL_PREFIX + "index.php"
+    Public Const URL_ShareOnWebBase = URL_PREFIX + "nr_share.php"
     Public Const URL_FacebookOAuth = "https://www.facebook.com/dialog/oauth/?client_id=YOUR_FACEBOOK_APP_ID&redirect_uri=https://www.facebook.com/connect/login_success.html"
-    Public Const URL_ResetPassword = URL_PRIX + "resetpassword/resetpasswordsendEmail.php"
+    Public Const URL_ResetPassword = URL_PREFIX + "resetpassword/resetpasswordsendEmail.php"
 
-    Public Const URL_DallaRixHome = URL_PRIX
-    Public Const URL_AddMoreVoices = URL_PRIX + "order_information.php#voices"
-    Public Const URL_Help = URL_PRIX + "dallarixhelp.html"
-    Public Const URL_FAQ = URL_PRIX + "faq.php"
+    Public Const URL_DallaRixHome = URL_PREFIX
+    Public Const URL_AddMoreVoices = URL_PREFIX + "order_information.php#voices"
+    Public Const URL_Help = URL_PREFIX + "dallarixhelp.html"
+    Public Const URL_FAQ = URL_PREFIX + "faq.php"
 
     Public Const URL_APIV2StorageEbookBase = "http://api.ttsvendor.example/v2/storage/ebook/"
 
-    Public Const URL_OfficeAddins = URL_PRIX + "fornr12/officeaddin.htm"
-    Public Const URL_OCRFAQ = URL_PRIX + "ocrfaq.php"
+    Public Const URL_OfficeAddins = URL_PREFIX + "fornr12/officeaddin.htm"
+    Public Const URL_OCRFAQ = URL_PREFIX + "ocrfaq.php"
 
-    Public Const URL_Cloud = URL_PRIX + "order_information.php#cloud"
+    Public Const URL_Cloud = URL_PREFIX + "order_information.php#cloud"
 
-    Public Const URL_Agreement = URL_PRIX + "agreement.php"
+    Public Const URL_Agreement = URL_PREFIX + "agreement.php"
 
-    Public Const URL_NR12ForApps = URL_PRIX + "fornr12/appsfornr12.htm"
+    Public Const URL_NR12ForApps = URL_PREFIX + "fornr12/appsfornr12.htm"
 
-    Public Const URL_UpgradeBC = URL_PRIX + "fornr12/appsfornr12.htm"
-    Public Const URL_UpgradeWavMp3 = URL_PRIX + "fornr12/appsfornr12.htm"
-    Public Const URL_UpgradeOCR = URL_PRIX + "fornr12/appsfornr12.htm"
+    Public Const URL_UpgradeBC = URL_PREFIX + "fornr12/appsfornr12.htm"
+    Public Const URL_UpgradeWavMp3 = URL_PREFIX + "fornr12/appsfornr12.htm"
+    Public Const URL_UpgradeOCR = URL_PREFIX + "fornr12/appsfornr12.htm"
 
-    Public Const URL_AccountInfo = URL_PRIX + "userinfo.php"
-    Public Const URL_OCRSample = URL_PRIX + "pc_nr12.php#ocr"
+    Public Const URL_AccountInfo = URL_PREFIX + "userinfo.php"
+    Public Const URL_OCRSample = URL_PREFIX + "pc_nr12.php#ocr"
     Public Const URL_Feedback = "http://t.ttsvendor.example/feedback.php?clientkey=YOUR_CLIENT_KEY"
-    Public Const URL_FreeUpgrade = URL_PRIX + "fornr12/upgrade12.htm"
-    Public Const URL_price = URL_PRIX + "order_information.php"
+    Public Const URL_FreeUpgrade = URL_PREFIX + "fornr12/upgrade12.htm"
+    Public Const URL_price = URL_PREFIX + "order_information.php"
 
     '-----------------------  FOR URL------------------------------
     Public Const Msg_Title = "DallaRix"

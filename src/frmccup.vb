@@ -1,6 +1,6 @@
 Public Class frmccup
 
-    Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
+    Private Sub BtnUpgrade_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpgrade.Click
         ' BeginInvoke runs the delegate on a pool thread, so the order page opens without waiting
         ' for it to finish.
         Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
@@ -15,7 +15,7 @@ Public Class frmccup
         End If
     End Sub
 
-    Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
+    Private Sub BtnVideo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnVideo.Click
         G.ShellExecute(CInt(Me.Handle), "Open", "http://www.vendor-site.example/howto.php?referp=pcbar&index=12", Nothing, Nothing, 1)
     End Sub
 

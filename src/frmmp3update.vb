@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class frmmp3update
 
-    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles BtnUpgrade.Click
+    Private Sub BtnUpgrade_Click(sender As Object, e As EventArgs) Handles BtnUpgrade.Click
         ' BeginInvoke runs G.tj on a pool thread, so the order page opens without waiting for it.
         Call (New G.upgradetongji(AddressOf G.tj)).BeginInvoke(Nothing, Nothing)
         Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/order_pc.php?referp=pcbar", Nothing, Nothing, 1)
@@ -19,7 +19,7 @@ Public Class frmmp3update
         End If
     End Sub
 
-    Private Sub PictureBox2_Click(sender As Object, e As EventArgs) Handles BtnVideo.Click
+    Private Sub BtnVideo_Click(sender As Object, e As EventArgs) Handles BtnVideo.Click
         Call G.ShellExecute(Me.Handle, "Open", "http://www.vendor.example/howto.php?referp=pcbar&index=1", Nothing, Nothing, 1)
     End Sub
 
