@@ -3,7 +3,6 @@ Imports System.Drawing
 Imports System.Xml
 Imports System.Threading
 
-Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports Common
 
 Partial Public Class FrmMain
